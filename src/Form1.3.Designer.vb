@@ -1,0 +1,52 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents マップコピーToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents スロポジ軸反転 As System.Windows.Forms.CheckBox
+    Friend WithEvents 表示ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents モード切替ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents テストToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents 倍率値 As System.Windows.Forms.ComboBox
+    Friend WithEvents 増減値 As System.Windows.Forms.ComboBox
+    Friend WithEvents 増 As System.Windows.Forms.Button
+    Friend WithEvents 減 As System.Windows.Forms.Button
+    Friend WithEvents 倍率変更 As System.Windows.Forms.Button
+    Friend WithEvents 値変更値 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents 値変更 As System.Windows.Forms.Button
+    Friend WithEvents CommentBox_Full As System.Windows.Forms.TextBox
+    Friend WithEvents filename As System.Windows.Forms.Label
+    Friend WithEvents savedate As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 貼り付けToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 値変更ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 倍率ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents X05ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents X075ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents X08ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents X09ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents X11ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents X12ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents X125ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents X2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 増量ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem14 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 減量ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem15 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem16 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem17 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem18 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem19 As System.Windows.Forms.ToolStripMenuItem
+End Class
