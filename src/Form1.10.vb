@@ -1,7 +1,7 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub 貼り付けVToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 貼り付けVToolStripMenuItem.Click, 貼り付けToolStripMenuItem.Click
+    Private Sub 貼り付けVToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 貼り付けVToolStripMenuItem.Click, 貼り付けToolStripMenuItem.Click, 貼り付けToolStripMenuItem2.Click, 貼り付けToolStripMenuItem3.Click
         Dim FXG As Single
         Dim TmpDGV As DataGridView
 
@@ -245,7 +245,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles スロポジ軸反転.CheckedChanged
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles スロポジ軸反転.CheckedChanged, スロポジ軸反転ToolStripMenuItem.Click
         ' Setting Checked raises CheckedChanged again, so this re-enters with the checkbox as
         ' sender before continuing.
         If sender Is スロポジ軸反転ToolStripMenuItem Then

@@ -383,7 +383,7 @@ Partial Public Class Form1
         値変更ToolStripMenuItem.Text = "値変更(" + 値変更値.Value.ToString("####0") + ")"
     End Sub
 
-    Private Sub ContextMenuStrip2_Opening(sender As System.Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub ContextMenuStrip2_Opening(sender As System.Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip2.Opening
         If Clipboard.ContainsText() Then
             貼り付けToolStripMenuItem2.Enabled = True
         Else
@@ -391,7 +391,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ContextMenuStrip3_Opening(sender As System.Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub ContextMenuStrip3_Opening(sender As System.Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip3.Opening
         If Clipboard.ContainsText() Then
             貼り付けToolStripMenuItem3.Enabled = True
         Else
@@ -434,7 +434,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub sub増_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem7.Click, ToolStripMenuItem10.Click, ToolStripMenuItem11.Click, ToolStripMenuItem8.Click, ToolStripMenuItem12.Click, ToolStripMenuItem13.Click, ToolStripMenuItem14.Click
+    Private Sub sub増_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem7.Click, ToolStripMenuItem10.Click, ToolStripMenuItem11.Click, ToolStripMenuItem8.Click, ToolStripMenuItem12.Click, ToolStripMenuItem13.Click, ToolStripMenuItem14.Click, ToolStripMenuItem21.Click, ToolStripMenuItem22.Click, ToolStripMenuItem23.Click, ToolStripMenuItem24.Click, ToolStripMenuItem25.Click
         Dim maxv As Single
         Dim minv As Single
         Dim i As Object

@@ -3,7 +3,7 @@ Option Explicit On
 Partial Public Class Form1
 	Inherits System.Windows.Forms.Form
 	
-	Private Sub sub減_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem9.Click, ToolStripMenuItem15.Click, ToolStripMenuItem16.Click, ToolStripMenuItem17.Click, ToolStripMenuItem18.Click, ToolStripMenuItem19.Click
+	Private Sub sub減_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem9.Click, ToolStripMenuItem15.Click, ToolStripMenuItem16.Click, ToolStripMenuItem17.Click, ToolStripMenuItem18.Click, ToolStripMenuItem19.Click, ToolStripMenuItem20.Click, ToolStripMenuItem27.Click, ToolStripMenuItem28.Click, ToolStripMenuItem29.Click, ToolStripMenuItem30.Click, ToolStripMenuItem31.Click
 		Dim ii As Object
 		Dim DGview As DataGridView
 		Dim Maxx, Minx As Single
@@ -46,7 +46,7 @@ Partial Public Class Form1
 		End If
 	End Sub
 	
-	Private Sub 行削除_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub 行削除_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 行削除ToolStripMenuItem.Click
 		Dim ii, Y, X As Object
 		Dim DGview As DataGridView
 		
@@ -97,7 +97,7 @@ Partial Public Class Form1
 		End If
 	End Sub
 	
-	Private Sub 列削除_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub 列削除_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 列削除ToolStripMenuItem.Click
 		Dim ii, Y, X As Object
 		Dim DGview As DataGridView
 		
@@ -145,7 +145,7 @@ Partial Public Class Form1
 		End If
 	End Sub
 	
-	Private Sub 行挿入_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub 行挿入_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 行挿入ToolStripMenuItem.Click
 		Dim ii, Y, X As Object
 		Dim DGview As DataGridView
 		
@@ -193,7 +193,7 @@ Partial Public Class Form1
 		End If
 	End Sub
 	
-	Private Sub 列挿入_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub 列挿入_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 列挿入ToolStripMenuItem.Click
 		Dim ii, Y, X As Object
 		Dim DGview As DataGridView
 		

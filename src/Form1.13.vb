@@ -1,7 +1,7 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub 補正値_Click(sender As Object, e As EventArgs)
+    Private Sub 補正値_Click(sender As Object, e As EventArgs) Handles 補正値ToolStripMenuItem.Click
         Dim iLoop As Integer
         Dim bEEsave As Boolean = False
         Dim vLoad As Single
@@ -170,7 +170,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub 加速補正_Click(sender As Object, e As EventArgs)
+    Private Sub 加速補正_Click(sender As Object, e As EventArgs) Handles 加速設定.Click, 加速設定ToolStripMenuItem.Click
         Dim iLoop As Integer
         Dim bEEsave As Boolean = False
         Dim vLoad As Single
@@ -330,7 +330,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub 始動補正_Click(sender As Object, e As EventArgs)
+    Private Sub 始動補正_Click(sender As Object, e As EventArgs) Handles 始動補正ToolStripMenuItem.Click
         Dim iLoop As Integer
         Dim bEEsave As Boolean = False
         Dim vLoad As Single
@@ -411,7 +411,7 @@ Partial Public Class Form1
     ''' Switches to the sub-controller fuel view. The change step allows negative values from -2000
     ''' to 2000.
     ''' </summary>
-    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles サブコン時燃料編集ToolStripMenuItem.Click
         サブコン時燃料編集ToolStripMenuItem.Checked = True
         リミット燃料編集ToolStripMenuItem.Checked = False
         DataGridViewUserControl1.Visible = False
@@ -428,7 +428,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Switches to the limit fuel view, where the change step runs from 0 to 12000.
     ''' </summary>
-    Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles リミット燃料編集ToolStripMenuItem.Click
         サブコン時燃料編集ToolStripMenuItem.Checked = False
         リミット燃料編集ToolStripMenuItem.Checked = True
         DataGridViewUserControl1.Visible = True
@@ -441,7 +441,7 @@ Partial Public Class Form1
         PictureBox5.Refresh()
     End Sub
 
-    Private Sub 初期値書込ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 初期値書込ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 初期値書込ToolStripMenuItem.Click
         Dim writeiniDialog As New OpenFileDialog()
 
         'USB接続されているか
@@ -474,7 +474,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub 初期値照合ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 初期値照合ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 初期値照合ToolStripMenuItem.Click
         Dim verifyiniDialog As New OpenFileDialog()
 
         'USB接続されているか
@@ -503,7 +503,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub 初期値読込ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 初期値読込ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 初期値保存ToolStripMenuItem.Click
         Dim result As DialogResult
 
         'Read Dialog用オブジェクトを作成する

@@ -31,7 +31,7 @@ Partial Public Class Form1
             ' list below.
             line = line1.Replace(ControlChars.Quote, "")
             '行の内容を文字列の配列に格納
-            DataString = line.Split(New Char() {ControlChars.Space, ","c, ControlChars.Back})
+            DataString = line.Split(New Char() {" "c, ","c, ControlChars.Back})
             If Not blVersionCheck Then
                 If DataString(0) = "Version" Then
                     If DataString(1) = "eBREAKER_iniData" And DataString(2) = DATAFILEVER Then
@@ -42,7 +42,7 @@ Partial Public Class Form1
                 Select Case DataString(0)
                     ' Bank ids are single uppercase hex characters, as Hex(idx) writes them, so
                     ' lowercase ids never match.
-                    Case "0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "A", "B", "C", "D", "F"
+                    Case "0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "A", "B", "C", "D", "E", "F"
                         ' The "&H" prefix makes Val read the id as hex, so "A" gives 10.
                         Dim ReadBank As Integer = CInt(Val("&H" & DataString(0)))
                         ProgDialog.ProgressBar1.Value = idx
@@ -118,7 +118,7 @@ Partial Public Class Form1
             line = LineInput(FileNum)
             line = line.Replace(ControlChars.Quote, "")
             '行の内容を文字列の配列に格納
-            DataString = line.Split(New Char() {ControlChars.Space, ","c, ControlChars.Back})
+            DataString = line.Split(New Char() {" "c, ","c, ControlChars.Back})
             If Not blVersionCheck Then
                 If DataString(0) = "Version" Then
                     If DataString(1) = "eBREAKER_iniData" And DataString(2) = DATAFILEVER Then
@@ -127,7 +127,7 @@ Partial Public Class Form1
                 End If
             Else
                 Select Case DataString(0)
-                    Case "0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "A", "B", "C", "D", "F"
+                    Case "0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "A", "B", "C", "D", "E", "F"
                         Dim ReadBank As Integer = CInt(Val("&H" & DataString(0)))
                         ProgDialog.ProgressBar1.Value = idx
                         ProgDialog.Label1.Text = "Bank=" & CStr(ReadBank)
@@ -237,7 +237,7 @@ Partial Public Class Form1
         End With
     End Function
 
-    Private Sub CommentBox_Sub_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CommentBox_Sub_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CommentBox_Sub.TextChanged
         Dim intByte As Integer
         ' MaxLength limits characters. This handler applies it as a code page 932 byte limit
         ' instead.

@@ -11,9 +11,32 @@ Partial Public Class Form1
     ''' Sizes both map arrays and both grids to 29 rpm columns by 21 throttle rows, sets every cell
     ''' to 0, and builds the colour scale.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim a, i, j As Integer
+
+        ' Sized before the grids are built: setting RowCount already fires CellEnter.
+        ReDim rDATA(63)
+        ReDim comment(1)
+        ReDim Select_Row(20)
+        ReDim Select_Col(SPDCOLUM)
+        ReDim Marker_X(SPDCOLUM)
+        ReDim Marker_Y(SPDCOLUM)
+        ReDim Marker_Select(SPDCOLUM)
+        ReDim program(&H7FFF)
+
+        ' 3D chart: walls, surface and labels lie inside PictureBox5 for both maps.
+        Xoffset_3D = 45
+        Rstep_3D = 18
+        T3Dstep_3D = 6
+        Tstep_3D = 5
+        R3Dstep_3D = -1
+        Yoffset_3D_Full = 180
+        Yrate_3d_Full = -0.01
+        Ystep_3D_FULL = 2000
+        Yoffset_3D_Sub = 120
+        Yrate_3D_SUB = -0.03
+        YStep_3D_SUB = 500
 
         ' Arrays are indexed (rpm column, throttle row) to match grid Item(column, row). 32
         ' columns are allocated, but only 0..SPDCOLUM (29 columns) are used by the grids.
@@ -407,7 +430,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub 読込_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 読込.Click
+    Private Sub 読込_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 読込.Click, 読込ToolStripMenuItem.Click
         Dim ret As DialogResult
         Dim OpenFileDialog1 As New OpenFileDialog
 
@@ -469,7 +492,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub 照合_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 照合.Click
+    Private Sub 照合_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 照合.Click, 照合ToolStripMenuItem.Click
         Dim OpenFileDialog1 As New OpenFileDialog
 
 

@@ -13,13 +13,6 @@ Partial Public Class Form1
     Private Const Yoffset_2D_Full As Integer = 275
     Private Const Xoffset_2D As Integer = 45
     Private Const Rstep_2D As Integer = 25
-    ''' <summary>
-    ''' The negative rate puts larger values higher on screen. Full mode maps 0 to 12000 onto y 275
-    ''' to 35, which is 240 pixels. Sub mode at -0.06 maps -2000 to 2000 onto y 270 to 30, also 240
-    ''' pixels.
-    ''' </summary>
-    Private Const Yrate_2D_Full As Single = -0.02
-    Private Const Yrate_2D_Sub As Single = -0.06
     '3次元
 
 

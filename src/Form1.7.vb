@@ -52,7 +52,7 @@ Partial Public Class Form1
     ''' Negative indices mark headers. Both negative is the corner, only the column negative is a
     ''' row header, only the row negative is a column header, and none negative is a cell.
     ''' </summary>
-    Private Sub DataGridViewUserControl2_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub DataGridViewUserControl2_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridViewUserControl2.CellMouseClick
 
         If e.ColumnIndex < 0 Then   '行ヘッダーの場合
             If e.RowIndex < 0 Then  '行列ヘッダーの場合
@@ -274,7 +274,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub DataGridViewUserControl2_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridViewUserControl2_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewUserControl2.CellValueChanged
 
         ' Value changes only redraw the previews while InitFlag is True.
         If InitFlag = True Then
@@ -285,7 +285,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub DataGridViewUserControl2_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs)
+    Private Sub DataGridViewUserControl2_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DataGridViewUserControl2.DataError
         e.Cancel = False
         Exit Sub
     End Sub

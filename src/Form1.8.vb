@@ -8,7 +8,7 @@ Partial Public Class Form1
 
     'DataGridView2 に関連する処理
     'CellValidatingイベントハンドラ
-    Private Sub DataGridViewUserControl2_CellValidating(ByVal sender As Object, ByVal e As DataGridViewCellValidatingEventArgs)
+    Private Sub DataGridViewUserControl2_CellValidating(ByVal sender As Object, ByVal e As DataGridViewCellValidatingEventArgs) Handles DataGridViewUserControl2.CellValidating
         Dim dgv As DataGridView = DirectCast(sender, DataGridView)
 
         '入力された文字列が空かどうかをチェック
@@ -39,13 +39,13 @@ Partial Public Class Form1
     End Sub
 
     'CellValidatedイベントハンドラ
-    Private Sub DataGridViewUserControl2_CellValidated(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub DataGridViewUserControl2_CellValidated(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridViewUserControl2.CellValidated
         Dim dgv As DataGridView = DirectCast(sender, DataGridView)
 
         dgv.Rows(e.RowIndex).ErrorText = Nothing
     End Sub
 
-    Private Sub DataGridViewUserControl2_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs)
+    Private Sub DataGridViewUserControl2_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles DataGridViewUserControl2.CellFormatting
         '値がnullなら何もしない
         If e.Value Is Nothing Then
             Return
@@ -55,7 +55,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub DataGridViewUserControl2_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs)
+    Private Sub DataGridViewUserControl2_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles DataGridViewUserControl2.EditingControlShowing
 
         If TypeOf e.Control Is DataGridViewTextBoxEditingControl Then
             Dim dgv As DataGridView = DirectCast(sender, DataGridView)
@@ -86,7 +86,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub 表示モード切替ボタン_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles モード切替ToolStripMenuItem.Click
+    Private Sub 表示モード切替ボタン_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles モード切替ToolStripMenuItem.Click, 表示モード切替.Click
         Dim I As Object = Nothing
 
         ' PictureBox5 visible means the 3D view is showing. The 2D row comes from whichever grid
@@ -468,7 +468,7 @@ Partial Public Class Form1
 
     End Sub
     'DataGridView2
-    Private Sub DataGridViewUserControl2_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridViewUserControl2_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewUserControl2.CellEnter
         If e.ColumnIndex >= 0 And e.RowIndex >= 0 Then
             Dim dgv As DataGridView = DirectCast(sender, DataGridView)
             dgv.Item(e.ColumnIndex, e.RowIndex).Style.BackColor = Color.Red
@@ -482,7 +482,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub DataGridViewUserControl2_CellLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridViewUserControl2_CellLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewUserControl2.CellLeave
         If e.ColumnIndex >= 0 And e.RowIndex >= 0 Then
             Dim dgv As DataGridView = DirectCast(sender, DataGridView)
             Dim ColCounter As Integer

@@ -46,6 +46,8 @@ Partial Public Class Form1
     Friend WithEvents ToolStripMenuItem31 As ToolStripMenuItem
     Friend WithEvents 加速設定 As Button
     Friend WithEvents 加速設定ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 補正値ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 始動補正ToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents DataGridViewUserControl2 As DataGridViewUserControl
     Friend WithEvents CommentBox_Sub As TextBox
     Friend WithEvents 初期値書込ToolStripMenuItem As ToolStripMenuItem
