@@ -136,12 +136,12 @@ Public Class Form4
             If j > 0 Then '0の目盛りを描画しない。
                 gr.DrawLine( _
                New Pen(Color.LightGray, 1), _
-               j * graphWidth / loopNum, graphBottom, _
-               j * graphWidth / loopNum, 0)
+               CInt(j * graphWidth / loopNum), graphBottom, _
+               CInt(j * graphWidth / loopNum), 0)
                 gr.DrawLine( _
                    New Pen(Color.Black, 1), _
-                   j * graphWidth / loopNum, graphBottom, _
-                   j * graphWidth / loopNum, graphBottom - 5)
+                   CInt(j * graphWidth / loopNum), graphBottom, _
+                   CInt(j * graphWidth / loopNum), graphBottom - 5)
             End If
 
         Next j

@@ -53,5 +53,6 @@ Public Class StartTests
         Dim main As Form = Started()
         Click(main, "exitToolStripMenuItem")
         Assert.True(main.IsDisposed)
+        Finish(main)
     End Sub
 End Class

@@ -12,8 +12,14 @@ Friend Module Ui
         Return forms.GetType().GetProperty(name, Every).GetValue(forms)
     End Function
 
+    ''' <summary>Exceptions the program's event handlers threw while a test ran.</summary>
+    Private ReadOnly Thrown As New List(Of Exception)
+
     ''' <summary>A fresh main window, shown as the program's start shows it.</summary>
     Function Started() As Form
+        Thrown.Clear()
+        RemoveHandler Application.ThreadException, AddressOf Record
+        AddHandler Application.ThreadException, AddressOf Record
         Dim main As Form = DefaultForm("Form1")
         main.Show()
         Application.DoEvents()
@@ -29,10 +35,15 @@ Friend Module Ui
         Return main
     End Function
 
+    Private Sub Record(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
+        Thrown.Add(e.Exception)
+    End Sub
+
     Sub Finish(ByVal main As Form)
-        If Part(main, "LabelSTATUS").Text = "接続中" Then Click(main, "接続")
+        If Not main.IsDisposed AndAlso Part(main, "LabelSTATUS").Text = "接続中" Then Click(main, "接続")
         main.Close()
         main.Dispose()
+        Assert.Empty(Thrown)
     End Sub
 
     ''' <summary>The open window of a type, or Nothing.</summary>
@@ -148,6 +159,7 @@ Friend Class Answers
     Public ReadOnly Shown As New List(Of String)
     Public Reply As Func(Of String, DialogResult) = Function(text) DialogResult.OK
     Public OnTick As Action
+    Public WhileTalking As Boolean
     Private WithEvents Ticker As New Timer With {.Interval = 20}
     Private ReadOnly Started As Date = Date.Now
 
@@ -171,7 +183,10 @@ Friend Class Answers
                 open.DialogResult = DialogResult.Abort
             End If
         Next
-        If OnTick IsNot Nothing And Not timedOut Then OnTick()
+        ' The program's windows are worked only where a person could: not while a message box is up,
+        ' nor while a command to the unit is under way unless WhileTalking.
+        Dim stack As String = Environment.StackTrace
+        If OnTick IsNot Nothing And Not timedOut AndAlso (WhileTalking OrElse Not stack.Contains("write_read_comm")) AndAlso Not stack.Contains("MessageBox.Show") Then OnTick()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
