@@ -64,8 +64,12 @@ Friend Module Ui
     End Function
 
     Function Run(ByVal owner As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Dim t As Type = owner.GetType()
+        Do While t.GetMethod(name, Every Or BindingFlags.DeclaredOnly) Is Nothing
+            t = t.BaseType
+        Loop
         Try
-            Return owner.GetType().GetMethod(name, Every).Invoke(owner, args)
+            Return t.GetMethod(name, Every Or BindingFlags.DeclaredOnly).Invoke(owner, args)
         Catch ex As TargetInvocationException
             Throw ex.InnerException
         End Try
@@ -150,17 +154,20 @@ Friend Module Ui
 End Module
 
 ''' <summary>
-''' Answers the message boxes a job opens, from a timer on the test thread, and records their text;
+''' Answers the message boxes and file dialogs a job opens, from a timer on the test thread, and
+''' records their text; file dialogs take the queued Files in turn.
 ''' OnTick runs on every tick, to work the program's other windows while the job waits on them.
 ''' </summary>
 Friend Class Answers
     Implements IDisposable
 
     Public ReadOnly Shown As New List(Of String)
+    Public ReadOnly Files As New Queue(Of String)
+    Private ReadOnly Chosen As New HashSet(Of Form)
     Public Reply As Func(Of String, DialogResult) = Function(text) DialogResult.OK
     Public OnTick As Action
     Public WhileTalking As Boolean
-    Private WithEvents Ticker As New Timer With {.Interval = 20}
+    Private WithEvents Ticker As New Timer With {.Interval = 5}
     Private ReadOnly Started As Date = Date.Now
 
     Sub New(Optional ByVal tick As Action = Nothing)
@@ -179,6 +186,17 @@ Friend Class Answers
                 Dim text As String = open.Text & ": " & Part(open, "msgbox_text")
                 Shown.Add(text)
                 open.DialogResult = If(timedOut, DialogResult.Cancel, Reply(text))
+            ElseIf open.GetType().Name = "DialogForm" AndAlso open.Visible AndAlso Chosen.Add(open) Then
+                ' A file dialog (Mono's own): the next queued file is typed in and chosen.
+                Dim dialog As Object = Part(open, "owner")
+                Shown.Add("file: " & dialog.Title)
+                ' Posted, so that a message box the choice opens is answered by a later tick.
+                If Files.Count > 0 And Not timedOut Then
+                    Part(dialog, "fileNameComboBox").Text = Files.Dequeue()
+                    open.BeginInvoke(Sub() Run(dialog, "OnClickOpenSaveButton", Nothing, EventArgs.Empty))
+                Else
+                    open.BeginInvoke(Sub() Run(dialog, "OnClickCancelButton", Nothing, EventArgs.Empty))
+                End If
             ElseIf timedOut AndAlso TypeOf open IsNot eBREAKER_PCX_DAT.Form1 Then
                 open.DialogResult = DialogResult.Abort
             End If

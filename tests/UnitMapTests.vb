@@ -9,7 +9,9 @@ Public Class UnitMapTests
         Dim main As Form = Connected()
         Try
             Using answers As New Answers()
-                Run(main, "writedata", path)
+                answers.Files.Enqueue(path)
+                Click(main, "書込")
+                Assert.True(answers.Has("現在編集中のマップを書き込むには、一旦保存してください"))
                 Assert.True(answers.Has("データ書込完了"))
                 Part(main, "filename").Text = path
                 Click(main, "読込ToolStripMenuItem")
@@ -39,11 +41,13 @@ Public Class UnitMapTests
         Try
             Using answers As New Answers()
                 Run(main, "writedata", path)
-                Run(main, "verifydata", path)
+                answers.Files.Enqueue(path)
+                Click(main, "照合ToolStripMenuItem")
                 Assert.True(answers.Has("データ照合完了"))
                 Dim unitValue As Single = subMap(5, 7)
                 subMap(5, 7) = unitValue + 1
-                Run(main, "verifydata", MapFile(subMap, fullMap, "a", "b"))
+                answers.Files.Enqueue(MapFile(subMap, fullMap, "a", "b"))
+                Click(main, "照合")
                 Assert.True(answers.Has("データ照合エラー" & vbLf & "MapData(1)(7,5) Data=" & (unitValue + 1) & " Read=" & unitValue))
             End Using
         Finally
