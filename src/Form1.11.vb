@@ -258,7 +258,7 @@ Partial Public Class Form1
         InitFlag = False
         For i = 0 To dgv.SelectedCells.Count - 1
             ' The step is added without rounding and then clamped to the active map's range.
-            dgv.SelectedCells(i).Value += 増減値.SelectedItem
+            dgv.SelectedCells(i).Value += CSng(増減値.SelectedItem)
             If dgv.SelectedCells(i).Value > maxv Then dgv.SelectedCells(i).Value = maxv
             If dgv.SelectedCells(i).Value < minv Then dgv.SelectedCells(i).Value = minv
         Next

@@ -71,7 +71,8 @@ Friend Module Ui
         Try
             Return t.GetMethod(name, Every Or BindingFlags.DeclaredOnly).Invoke(owner, args)
         Catch ex As TargetInvocationException
-            Throw ex.InnerException
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+            Return Nothing
         End Try
     End Function
 
@@ -90,10 +91,15 @@ Friend Module Ui
         Return Part(main, "DataGridViewUserControl" & number)
     End Function
 
-    ''' <summary>Clicks a cell or header of a grid (-1 for a header) through the grid's own event.</summary>
-    Sub ClickCell(ByVal dgv As DataGridView, ByVal column As Integer, ByVal row As Integer, Optional ByVal keys As Keys = Keys.None, Optional ByVal button As MouseButtons = MouseButtons.Left)
+    ''' <summary>
+    ''' Clicks a cell or header of a grid (-1 for a header): raises the grid's own CellMouseClick
+    ''' event, which Mono's grid cannot raise itself for headers.
+    ''' </summary>
+    Sub ClickCell(ByVal dgv As DataGridView, ByVal column As Integer, ByVal row As Integer, Optional ByVal keys As Keys = Keys.None)
+        Dim handlers As ComponentModel.EventHandlerList = Part(dgv, "Events")
+        Dim clicked As DataGridViewCellMouseEventHandler = handlers(GetType(DataGridView).GetField("CellMouseClickEvent", Every).GetValue(Nothing))
         Modifiers = keys
-        Run(dgv, "OnCellMouseClick", New DataGridViewCellMouseEventArgs(column, row, 1, 1, New MouseEventArgs(button, 1, 1, 1, 0)))
+        clicked(dgv, New DataGridViewCellMouseEventArgs(column, row, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)))
         Modifiers = Keys.None
     End Sub
 
