@@ -129,7 +129,7 @@ Partial Public Class Form1
     ''' </summary>
     Private eeprom() As Byte                            'データ格納用EEPROM
 
-    'Ecu本体書き込み用プログラム（32KB、未対応）
+    'Ecu本体書き込み用プログラム（32KB）
     Private program() As Byte                           'データ格納用ROM
 
     'アプリケーション純正本体切り替えフラグ

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Test window. The caller's loop fills the labels from the unit; Button2 to Button6 close with
-''' DialogResult.Yes to send a test command, and Button1 with Abort ends the loop.
+''' Test window. The caller's loop fills the labels from the unit; Button2 to Button6 set
+''' DialogResult.Yes to send a test command, and Button1 sets Abort to end the loop.
 ''' </summary>
 Public Class Form3
 

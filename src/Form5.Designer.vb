@@ -91,7 +91,6 @@ Partial Class Form5
         Me.AceIncud1.Name = "AceIncud1"
         Me.AceIncud1.Size = New System.Drawing.Size(48, 19)
         Me.AceIncud1.TabIndex = 2
-        Me.AceIncud1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AceIncud2
         '
@@ -100,7 +99,6 @@ Partial Class Form5
         Me.AceIncud2.Name = "AceIncud2"
         Me.AceIncud2.Size = New System.Drawing.Size(48, 19)
         Me.AceIncud2.TabIndex = 3
-        Me.AceIncud2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AceIncud3
         '
@@ -109,7 +107,6 @@ Partial Class Form5
         Me.AceIncud3.Name = "AceIncud3"
         Me.AceIncud3.Size = New System.Drawing.Size(48, 19)
         Me.AceIncud3.TabIndex = 4
-        Me.AceIncud3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AceIncud4
         '
@@ -118,7 +115,6 @@ Partial Class Form5
         Me.AceIncud4.Name = "AceIncud4"
         Me.AceIncud4.Size = New System.Drawing.Size(48, 19)
         Me.AceIncud4.TabIndex = 5
-        Me.AceIncud4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AceIncud5
         '
@@ -127,7 +123,6 @@ Partial Class Form5
         Me.AceIncud5.Name = "AceIncud5"
         Me.AceIncud5.Size = New System.Drawing.Size(48, 19)
         Me.AceIncud5.TabIndex = 6
-        Me.AceIncud5.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AceIncud6
         '
@@ -136,7 +131,6 @@ Partial Class Form5
         Me.AceIncud6.Name = "AceIncud6"
         Me.AceIncud6.Size = New System.Drawing.Size(48, 19)
         Me.AceIncud6.TabIndex = 7
-        Me.AceIncud6.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AceIncud7
         '
@@ -145,7 +139,6 @@ Partial Class Form5
         Me.AceIncud7.Name = "AceIncud7"
         Me.AceIncud7.Size = New System.Drawing.Size(48, 19)
         Me.AceIncud7.TabIndex = 8
-        Me.AceIncud7.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AceIncud8
         '
@@ -154,7 +147,6 @@ Partial Class Form5
         Me.AceIncud8.Name = "AceIncud8"
         Me.AceIncud8.Size = New System.Drawing.Size(48, 19)
         Me.AceIncud8.TabIndex = 9
-        Me.AceIncud8.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AceIncud9
         '
@@ -163,7 +155,6 @@ Partial Class Form5
         Me.AceIncud9.Name = "AceIncud9"
         Me.AceIncud9.Size = New System.Drawing.Size(48, 19)
         Me.AceIncud9.TabIndex = 10
-        Me.AceIncud9.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AceIncud10
         '
@@ -172,7 +163,6 @@ Partial Class Form5
         Me.AceIncud10.Name = "AceIncud10"
         Me.AceIncud10.Size = New System.Drawing.Size(48, 19)
         Me.AceIncud10.TabIndex = 11
-        Me.AceIncud10.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AceIncud11
         '
@@ -181,7 +171,6 @@ Partial Class Form5
         Me.AceIncud11.Name = "AceIncud11"
         Me.AceIncud11.Size = New System.Drawing.Size(48, 19)
         Me.AceIncud11.TabIndex = 12
-        Me.AceIncud11.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label2
         '
@@ -200,7 +189,6 @@ Partial Class Form5
         Me.AceRPMud1.Name = "AceRPMud1"
         Me.AceRPMud1.Size = New System.Drawing.Size(48, 19)
         Me.AceRPMud1.TabIndex = 14
-        Me.AceRPMud1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AceRPMud2
         '
@@ -211,7 +199,6 @@ Partial Class Form5
         Me.AceRPMud2.Name = "AceRPMud2"
         Me.AceRPMud2.Size = New System.Drawing.Size(48, 19)
         Me.AceRPMud2.TabIndex = 15
-        Me.AceRPMud2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AceRPMud3
         '
@@ -222,7 +209,6 @@ Partial Class Form5
         Me.AceRPMud3.Name = "AceRPMud3"
         Me.AceRPMud3.Size = New System.Drawing.Size(48, 19)
         Me.AceRPMud3.TabIndex = 16
-        Me.AceRPMud3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AceRPMud4
         '
@@ -233,7 +219,6 @@ Partial Class Form5
         Me.AceRPMud4.Name = "AceRPMud4"
         Me.AceRPMud4.Size = New System.Drawing.Size(48, 19)
         Me.AceRPMud4.TabIndex = 17
-        Me.AceRPMud4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AceRPMud5
         '
@@ -244,7 +229,6 @@ Partial Class Form5
         Me.AceRPMud5.Name = "AceRPMud5"
         Me.AceRPMud5.Size = New System.Drawing.Size(48, 19)
         Me.AceRPMud5.TabIndex = 18
-        Me.AceRPMud5.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AceRPMud6
         '
@@ -255,7 +239,6 @@ Partial Class Form5
         Me.AceRPMud6.Name = "AceRPMud6"
         Me.AceRPMud6.Size = New System.Drawing.Size(48, 19)
         Me.AceRPMud6.TabIndex = 19
-        Me.AceRPMud6.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AceRPMud7
         '
@@ -266,7 +249,6 @@ Partial Class Form5
         Me.AceRPMud7.Name = "AceRPMud7"
         Me.AceRPMud7.Size = New System.Drawing.Size(48, 19)
         Me.AceRPMud7.TabIndex = 20
-        Me.AceRPMud7.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'AceRPMud8
         '
@@ -277,7 +259,6 @@ Partial Class Form5
         Me.AceRPMud8.Name = "AceRPMud8"
         Me.AceRPMud8.Size = New System.Drawing.Size(48, 19)
         Me.AceRPMud8.TabIndex = 21
-        Me.AceRPMud8.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Button2
         '
@@ -303,7 +284,7 @@ Partial Class Form5
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(610, 210)
+        Me.ClientSize = New System.Drawing.Size(610, 230)
         Me.ControlBox = False
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False

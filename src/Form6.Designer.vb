@@ -66,7 +66,6 @@ Partial Class Form6
         Me.ESud1.Name = "ESud1"
         Me.ESud1.Size = New System.Drawing.Size(48, 19)
         Me.ESud1.TabIndex = 1
-        Me.ESud1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'ESud2
         '
@@ -77,7 +76,6 @@ Partial Class Form6
         Me.ESud2.Name = "ESud2"
         Me.ESud2.Size = New System.Drawing.Size(48, 19)
         Me.ESud2.TabIndex = 2
-        Me.ESud2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'ESud3
         '
@@ -88,7 +86,6 @@ Partial Class Form6
         Me.ESud3.Name = "ESud3"
         Me.ESud3.Size = New System.Drawing.Size(48, 19)
         Me.ESud3.TabIndex = 3
-        Me.ESud3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'ESud4
         '
@@ -99,7 +96,6 @@ Partial Class Form6
         Me.ESud4.Name = "ESud4"
         Me.ESud4.Size = New System.Drawing.Size(48, 19)
         Me.ESud4.TabIndex = 4
-        Me.ESud4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'ESud5
         '
@@ -110,7 +106,6 @@ Partial Class Form6
         Me.ESud5.Name = "ESud5"
         Me.ESud5.Size = New System.Drawing.Size(48, 19)
         Me.ESud5.TabIndex = 5
-        Me.ESud5.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'ESud6
         '
@@ -121,7 +116,6 @@ Partial Class Form6
         Me.ESud6.Name = "ESud6"
         Me.ESud6.Size = New System.Drawing.Size(48, 19)
         Me.ESud6.TabIndex = 6
-        Me.ESud6.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'ESud7
         '
@@ -132,7 +126,6 @@ Partial Class Form6
         Me.ESud7.Name = "ESud7"
         Me.ESud7.Size = New System.Drawing.Size(48, 19)
         Me.ESud7.TabIndex = 7
-        Me.ESud7.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'ESud8
         '
@@ -143,7 +136,6 @@ Partial Class Form6
         Me.ESud8.Name = "ESud8"
         Me.ESud8.Size = New System.Drawing.Size(48, 19)
         Me.ESud8.TabIndex = 8
-        Me.ESud8.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'ESud9
         '
@@ -154,7 +146,6 @@ Partial Class Form6
         Me.ESud9.Name = "ESud9"
         Me.ESud9.Size = New System.Drawing.Size(48, 19)
         Me.ESud9.TabIndex = 9
-        Me.ESud9.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'ESud10
         '
@@ -165,7 +156,6 @@ Partial Class Form6
         Me.ESud10.Name = "ESud10"
         Me.ESud10.Size = New System.Drawing.Size(48, 19)
         Me.ESud10.TabIndex = 10
-        Me.ESud10.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'ESud11
         '
@@ -176,7 +166,6 @@ Partial Class Form6
         Me.ESud11.Name = "ESud11"
         Me.ESud11.Size = New System.Drawing.Size(48, 19)
         Me.ESud11.TabIndex = 11
-        Me.ESud11.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Button2
         '
@@ -202,7 +191,7 @@ Partial Class Form6
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(610, 130)
+        Me.ClientSize = New System.Drawing.Size(610, 150)
         Me.ControlBox = False
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False

@@ -111,30 +111,34 @@ Public Class MaintenanceTests
     Public Sub TestWindowShowsTheUnitsReadingsAndRepliesAndCloses()
         Dim main As Form = Connected()
         Dim readings As String = Nothing
-        Dim stage As Integer = 0
+        Dim commands() As String = {"Button2 g", "Button3 l", "Button4 i", "Button6 j", "Button5 e"}
+        Dim stage As Integer = -1
         Try
             ' The test window's loop lets events through only while it talks to the unit.
             Using answers As New Answers() With {.WhileTalking = True}
                 answers.OnTick = Sub()
                                      Dim test As Form = OpenForm(Of eBREAKER_PCX_DAT.Form3)()
-                                     If test Is Nothing Then Return
-                                     If stage = 0 Then
+                                     If test Is Nothing Or stage > commands.Length Then Return
+                                     If stage = -1 Then
                                          Part(test, "CheckBox1").Checked = True
-                                         stage = 1
-                                     ElseIf stage = 1 AndAlso Part(test, "Label7").Text <> "0" Then
+                                         If Part(test, "Label7").Text = "0" Then Return
                                          readings = String.Join(" ", {"PinfoLabel14", "Label5", "Label6", "Label10", "Label11", "Label7", "Label9", "Label18", "Label17"}.Select(Function(name) Part(test, name).Text.Trim()))
-                                         Part(test, "Button4").Focus()
-                                         Click(test, "Button4")
-                                         stage = 2
-                                     ElseIf stage = 2 AndAlso answers.Has("i OK") Then
-                                         Click(test, "Button1")
-                                         stage = 3
+                                         stage = 0
+                                     ElseIf stage > 0 AndAlso Not answers.Has("返答: " & commands(stage - 1).Split(" "c)(1) & " OK") Then
+                                         Return
                                      End If
+                                     If stage < commands.Length Then
+                                         Dim button As Button = Part(test, commands(stage).Split(" "c)(0))
+                                         button.Focus()
+                                         Click(test, button.Name)
+                                     Else
+                                         Click(test, "Button1")
+                                     End If
+                                     stage += 1
                                  End Sub
                 Click(main, "テストToolStripMenuItem")
-                Assert.True(answers.Has("返答: i OK"))
             End Using
-            Assert.Equal(3, stage)
+            Assert.Equal(commands.Length + 1, stage)
             Assert.Matches("^UNIT HP1001 +" & vbLf & "PROGRAM SUM [0-9A-F]{4} \d+ 90 OFF ON \d+ \d+ \d+ \d+$", readings)
             Assert.Null(OpenForm(Of eBREAKER_PCX_DAT.Form3)())
         Finally

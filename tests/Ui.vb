@@ -82,7 +82,7 @@ Friend Module Ui
         If TypeOf item Is CheckBox Then
             Run(item, "OnClick", EventArgs.Empty)
         Else
-            item.PerformClick()
+            Run(item, "PerformClick")
         End If
         Application.DoEvents()
     End Sub
@@ -170,6 +170,7 @@ Friend Class Answers
     Public ReadOnly Shown As New List(Of String)
     Public ReadOnly Files As New Queue(Of String)
     Private ReadOnly Chosen As New HashSet(Of Form)
+    Private working As Boolean
     Public Reply As Func(Of String, DialogResult) = Function(text) DialogResult.OK
     Public OnTick As Action
     Public WhileTalking As Boolean
@@ -210,7 +211,14 @@ Friend Class Answers
         ' The program's windows are worked only where a person could: not while a message box is up,
         ' nor while a command to the unit is under way unless WhileTalking.
         Dim stack As String = Environment.StackTrace
-        If OnTick IsNot Nothing And Not timedOut AndAlso (WhileTalking OrElse Not stack.Contains("write_read_comm")) AndAlso Not stack.Contains("MessageBox.Show") Then OnTick()
+        If OnTick IsNot Nothing And Not timedOut And Not working AndAlso (WhileTalking OrElse Not stack.Contains("write_read_comm")) AndAlso Not stack.Contains("MessageBox.Show") Then
+            working = True
+            Try
+                OnTick()
+            Finally
+                working = False
+            End Try
+        End If
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
