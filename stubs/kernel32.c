@@ -141,6 +141,7 @@ static void command(Unit *u, const char *c, int n)
     unsigned char data[16];
     char text[80];
     long addr = n >= 5 ? hex(c + 1, 4) : -1;
+    long bank = n >= 2 ? hex(c + 1, 1) : -1;
     int i;
 
     u->replylen = 0;
@@ -161,10 +162,10 @@ static void command(Unit *u, const char *c, int n)
         snprintf(sum, sizeof sum, "PROGRAM SUM %04X", total & 0xFFFF);
         snprintf(text, sizeof text, "UNIT %-27.27s%-32.32s", unit_id(), sum);
         reply(u, text, 64);
-    } else if (n == 2 && c[0] == '1' && hex(c + 1, 1) >= 0) {
-        reply(u, u->bank[hex(c + 1, 1)], 16);
-    } else if (n == 34 && c[0] == '2' && hex(c + 1, 1) >= 0 && block(c + 2, data)) {
-        memcpy(u->bank[hex(c + 1, 1)], data, 16);
+    } else if (n == 2 && c[0] == '1' && bank >= 0) {
+        reply(u, u->bank[bank], 16);
+    } else if (n == 34 && c[0] == '2' && bank >= 0 && block(c + 2, data)) {
+        memcpy(u->bank[bank], data, 16);
         snprintf(text, sizeof text, "2%cOK\r\n", c[1]);
         replytext(u, text);
     } else if (n == 1 && c[0] == 'a') {
