@@ -58,7 +58,8 @@ Partial Public Class Form1
 		
 		InitFlag = False
 		
-		For Y = 0 To 20
+		' Bottom up, so that the rows moved up are all ones already handled.
+		For Y = 20 To 0 Step -1
 			If Select_Row(Y) = True Then
 				' Rows are 0 to 20. When this loop exits, ii is 20, even when Y is 20 and the body
 				' never runs. So the freed last row is the one filled below.
@@ -109,7 +110,7 @@ Partial Public Class Form1
 		
 		InitFlag = False
 		
-		For X = 0 To SPDCOLUM
+		For X = SPDCOLUM To 0 Step -1
 			If Select_Col(X) = True Then
 				' 27 is SPDCOLUM - 1, so after the loop ii is SPDCOLUM, the last column.
 				For ii = X To 27

@@ -244,9 +244,11 @@ Partial Public Class Form1
         intByte = Encoding.GetEncoding(932).GetByteCount(CommentBox_Sub.Text)
         If CommentBox_Sub.MaxLength < intByte Then
             Dim bArr As Byte() = Encoding.GetEncoding(932).GetBytes(CommentBox_Sub.Text)
-            ' Keeps the first MaxLength bytes. With MaxLength 10, "あいうえおか" (12 bytes) becomes
-            ' "あいうえお". Assigning Text raises TextChanged again.
-            CommentBox_Sub.Text = New String(Encoding.GetEncoding(932).GetChars(bArr, 0, CommentBox_Sub.MaxLength))
+            Dim cArr(CommentBox_Sub.MaxLength - 1) As Char
+            ' Keeps the whole characters within the first MaxLength bytes: a decoder that is not
+            ' flushed holds back a double-byte character cut at the limit. With MaxLength 10,
+            ' "あいうえおか" (12 bytes) becomes "あいうえお". Assigning Text raises TextChanged again.
+            CommentBox_Sub.Text = New String(cArr, 0, Encoding.GetEncoding(932).GetDecoder().GetChars(bArr, 0, CommentBox_Sub.MaxLength, cArr, 0, False))
             ' Moves the caret to the end, because replacing Text resets it.
             CommentBox_Sub.SelectionStart = CommentBox_Sub.MaxLength
         End If
@@ -257,7 +259,8 @@ Partial Public Class Form1
         intByte = Encoding.GetEncoding(932).GetByteCount(CommentBox_Full.Text)
         If CommentBox_Full.MaxLength < intByte Then
             Dim bArr As Byte() = Encoding.GetEncoding(932).GetBytes(CommentBox_Full.Text)
-            CommentBox_Full.Text = New String(Encoding.GetEncoding(932).GetChars(bArr, 0, CommentBox_Full.MaxLength))
+            Dim cArr(CommentBox_Full.MaxLength - 1) As Char
+            CommentBox_Full.Text = New String(cArr, 0, Encoding.GetEncoding(932).GetDecoder().GetChars(bArr, 0, CommentBox_Full.MaxLength, cArr, 0, False))
             CommentBox_Full.SelectionStart = CommentBox_Full.MaxLength
         End If
     End Sub

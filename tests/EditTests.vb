@@ -54,6 +54,22 @@ Public Class EditTests
     End Sub
 
     <Fact>
+    Public Sub AMemoOverTheLimitKeepsItsWholeCharactersWithinTheLimit()
+        ' 1 + 200 x 2 bytes in code page 932: the 256-byte limit falls inside a double-byte character.
+        Dim path As String = MapFile(Pattern(-2000, 2000, 1), Pattern(0, 12000, 2), "a" & New String("あ"c, 200), "b")
+        Dim main As Form = Started()
+        Try
+            Using answers As New Answers()
+                answers.Files.Enqueue(path)
+                Click(main, "開く")
+            End Using
+            Assert.Equal("a" & New String("あ"c, 127), Part(main, "CommentBox_Sub").Text)
+        Finally
+            Finish(main)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CopiedCellsAndRowsPasteAndTextThatIsNoNumberIsRefused()
         Dim main As Form = Started()
         Try
@@ -69,12 +85,12 @@ Public Class EditTests
                 ' A whole row onto two selected rows, through the row header menu.
                 ClickCell(dgv, -1, 3)
                 Click(main, "ToolStripMenuItem6")
-                ClickCell(dgv, -1, 7)
-                ClickCell(dgv, -1, 9, Keys.Control)
+                ClickCell(dgv, -1, 1)
+                ClickCell(dgv, -1, 5, Keys.Control)
                 Click(main, "貼り付けToolStripMenuItem3")
-                Assert.Equal(Values(dgv, 3), Values(dgv, 7))
-                Assert.Equal(Values(dgv, 3), Values(dgv, 9))
-                Assert.Equal(CSng(-200), CSng(dgv.Item(0, 8).Value))
+                Assert.Equal(Values(dgv, 3), Values(dgv, 1))
+                Assert.Equal(Values(dgv, 3), Values(dgv, 5))
+                Assert.Equal(CSng(-600), CSng(dgv.Item(0, 4).Value))
                 ' Text that is no number, through the column header menu; the menu offers paste
                 ' only while the clipboard holds text.
                 Clipboard.Clear()
@@ -138,15 +154,17 @@ Public Class EditTests
             Assert.Equal(row19, Values(dgv, 20))
             Assert.Equal(CSng(-700), CSng(dgv.Item(0, 4).Value))
             ClickCell(dgv, -1, 3)
+            ClickCell(dgv, -1, 4, Keys.Control)
             Click(main, "行削除ToolStripMenuItem")
-            Assert.Equal(CSng(-700), CSng(dgv.Item(0, 3).Value))
-            Assert.True(Values(dgv, 20).All(Function(v) v = 7))
+            Assert.Equal(CSng(-600), CSng(dgv.Item(0, 3).Value))
+            Assert.True(Values(dgv, 19).Concat(Values(dgv, 20)).All(Function(v) v = 7))
             ClickCell(dgv, 2, -1)
             Click(main, "列挿入ToolStripMenuItem")
             Assert.Equal({7.0F, -999.0F, -998.0F, -973.0F}, {CSng(dgv.Item(2, 0).Value), CSng(dgv.Item(1, 0).Value), CSng(dgv.Item(3, 0).Value), CSng(dgv.Item(28, 0).Value)})
             ClickCell(dgv, 0, -1)
+            ClickCell(dgv, 1, -1, Keys.Control)
             Click(main, "列削除ToolStripMenuItem")
-            Assert.Equal({-999.0F, 7.0F, 7.0F}, {CSng(dgv.Item(0, 0).Value), CSng(dgv.Item(1, 0).Value), CSng(dgv.Item(28, 0).Value)})
+            Assert.Equal({7.0F, -998.0F, 7.0F, 7.0F}, {CSng(dgv.Item(0, 0).Value), CSng(dgv.Item(1, 0).Value), CSng(dgv.Item(27, 0).Value), CSng(dgv.Item(28, 0).Value)})
         Finally
             Finish(main)
         End Try
@@ -158,6 +176,7 @@ Public Class EditTests
         Try
             For Each number As Integer In {1, 2}
                 Dim dgv As DataGridView = Grid(main, number)
+                Click(main, If(number = 1, "リミット燃料編集ToolStripMenuItem", "サブコン時燃料編集ToolStripMenuItem"))
                 ClickCell(dgv, -1, -1)
                 Assert.Equal(29 * 21, dgv.SelectedCells.Count)
                 ClickCell(dgv, -1, -1)

@@ -92,14 +92,13 @@ Friend Module Ui
     End Function
 
     ''' <summary>
-    ''' Clicks a cell or header of a grid (-1 for a header): raises the grid's own CellMouseClick
-    ''' event, which Mono's grid cannot raise itself for headers.
+    ''' Clicks a cell or header of a grid (-1 for a header) as the mouse does: the grid's own mouse
+    ''' click handling at the middle of the cell.
     ''' </summary>
     Sub ClickCell(ByVal dgv As DataGridView, ByVal column As Integer, ByVal row As Integer, Optional ByVal keys As Keys = Keys.None)
-        Dim handlers As ComponentModel.EventHandlerList = Part(dgv, "Events")
-        Dim clicked As DataGridViewCellMouseEventHandler = handlers(GetType(DataGridView).GetField("CellMouseClickEvent", Every).GetValue(Nothing))
+        Dim cell As Rectangle = dgv.GetCellDisplayRectangle(column, row, False)
         Modifiers = keys
-        clicked(dgv, New DataGridViewCellMouseEventArgs(column, row, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)))
+        Run(dgv, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2, 0))
         Modifiers = Keys.None
     End Sub
 
