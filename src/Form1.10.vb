@@ -75,9 +75,20 @@ Partial Public Class Form1
             Dim len_x As Integer = 0
             '貼り付けデータと貼り付けるグリッドの行列数が一致しない場合はエラーを出す
             For Each Cell_Rows As String In ClipArray_Row
+                ' Each check runs before its line or field is read. With clip_y 19 and RowCount
+                ' 21, a third line would fall on row 21 and is rejected.
+                If clip_y + buf_y >= TmpDGV.RowCount Then
+                    MessageBox.Show("このデータは貼り付けられません(行オーバー)", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Return
+
+                End If
 
                 buf_x = 0
                 For Each Cell_Cols As String In Cell_Rows.Split(ControlChars.Tab)
+                    If clip_x + buf_x >= TmpDGV.ColumnCount Then
+                        MessageBox.Show("このデータは貼り付けられません(列オーバー)", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Return
+                    End If
                     len_x += 1
                     If Cell_Cols <> "" Then
                         If Not Single.TryParse(Cell_Cols, FXG) Then
@@ -91,20 +102,9 @@ Partial Public Class Form1
                         End If
                     End If
                     buf_x = buf_x + 1
-                    ' The check runs after the increment. With clip_x 27 and ColumnCount 29, a
-                    ' third field gives 30 and is rejected.
-                    If clip_x + buf_x > TmpDGV.ColumnCount Then
-                        MessageBox.Show("このデータは貼り付けられません(列オーバー)", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        Return
-                    End If
                 Next
 
                 buf_y = buf_y + 1
-                If clip_y + buf_y > TmpDGV.RowCount Then
-                    MessageBox.Show("このデータは貼り付けられません(行オーバー)", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    Return
-
-                End If
             Next
 
             Dim Cnt_Cols As Integer

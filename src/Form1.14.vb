@@ -33,7 +33,7 @@ Partial Public Class Form1
             '行の内容を文字列の配列に格納
             DataString = line.Split(New Char() {" "c, ","c, ControlChars.Back})
             If Not blVersionCheck Then
-                If DataString(0) = "Version" Then
+                If DataString(0) = "Version" And DataString.Length > 2 Then
                     If DataString(1) = "eBREAKER_iniData" And DataString(2) = DATAFILEVER Then
                         blVersionCheck = True
                     End If
@@ -53,7 +53,8 @@ Partial Public Class Form1
                         If ProgDialog.DialogResult = DialogResult.Abort Then
                             MessageBox.Show("データ書込中断", "お知らせ", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             ProgDialog.Close()
-                            Exit Do
+                            FileClose(FileNum)
+                            Exit Sub
                         End If
                         ' 17 fields are the bank id followed by 16 values.
                         If DataString.Length = 17 And ReadBank >= 0 And ReadBank <= 16 Then
@@ -120,7 +121,7 @@ Partial Public Class Form1
             '行の内容を文字列の配列に格納
             DataString = line.Split(New Char() {" "c, ","c, ControlChars.Back})
             If Not blVersionCheck Then
-                If DataString(0) = "Version" Then
+                If DataString(0) = "Version" And DataString.Length > 2 Then
                     If DataString(1) = "eBREAKER_iniData" And DataString(2) = DATAFILEVER Then
                         blVersionCheck = True
                     End If
@@ -135,7 +136,8 @@ Partial Public Class Form1
                         If ProgDialog.DialogResult = DialogResult.Abort Then
                             MessageBox.Show("データ照合中断", "お知らせ", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             ProgDialog.Close()
-                            Exit Do
+                            FileClose(FileNum)
+                            Exit Sub
                         End If
                         If DataString.Length = 17 And ReadBank >= 0 And ReadBank <= 16 Then
                             ' "1" plus the bank id is the read request. The reply must hold the

@@ -305,10 +305,9 @@ Partial Public Class Form1
 
                 'SET状態
                 bRet = SetCommState(hComm, stDCB)
-                Call TimeOutSet()
-                ' bRet here holds the SetCommTimeouts result, because TimeOutSet overwrites the
-                ' value SetCommState returned. A failing SetCommState alone therefore does not
-                ' reach this check.
+                ' The timeouts are set only on a port that took the line settings, so bRet is
+                ' False here when either call failed.
+                If bRet = True Then Call TimeOutSet()
                 If bRet = False Then
                     wf = "違デバイス"
                 Else
@@ -368,6 +367,8 @@ Partial Public Class Form1
             End If
 
             If wf <> "" Then
+                ' The port opened for the check is let go, so that a later connect can open it.
+                If hComm <> -1 Then bRet = CloseHandle(hComm)
                 MessageBox.Show("本体と接続できません" & vbLf & wf & vbLf & System.Text.Encoding.UTF8.GetString(rDATA), "接続エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
                 '通信OK

@@ -59,7 +59,7 @@ Partial Public Class Form1
                 graph.DrawLine(New Pen(Color.Black, 1), Xoffset_2D + 694, i * Yrate + Yoffset, Xoffset_2D + 700, i * Yrate + Yoffset)
                 graph.DrawString(String.Format("{0,3:##0}", i), New Font("ＭＳ Ｐゴシック", 10), Brushes.Black, Xoffset_2D, (i - 1.5) * Yrate + Yoffset - 5, NumRight)
                 graph.DrawString(i, New Font("ＭＳ Ｐゴシック", 10), Brushes.Black, Xoffset_2D + 700, (i - 1.5) * Yrate + Yoffset - 5)
-            ElseIf (i Mod 500) = 5 Then
+            ElseIf (i Mod 500) = 250 Then
 
                 graph.DrawLine(New Pen(Color.Black, 1), Xoffset_2D, i * Yrate + Yoffset, Xoffset_2D + 4, i * Yrate + Yoffset)
                 graph.DrawLine(New Pen(Color.Black, 1), Xoffset_2D + 696, i * Yrate + Yoffset, Xoffset_2D + 700, i * Yrate + Yoffset)
@@ -311,14 +311,15 @@ Partial Public Class Form1
                     aG.CenterColor = c1
                     graph.FillPolygon(aG, psp)
                     graph.DrawPolygon(Pens.Black, psp)
+                    aG.Dispose()
 
                     ' Vertical lines rise from the floor at column 0 on even rows and along row 20
                     ' on even columns, lining up with the axis labels.
                     If i = 0 And tv Mod 2 = 1 Then
-                        graph.DrawLine(New Pen(Color.Black, 1), i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(FI_min * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D, i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(iggps7 * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D)
+                        graph.DrawLine(Pens.Black, i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(FI_min * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D, i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(iggps7 * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D)
                     End If
                     If tv = 19 And i Mod 2 = 0 Then
-                        graph.DrawLine(New Pen(Color.Black, 1), i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(FI_min * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D, i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(iggps7 * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D)
+                        graph.DrawLine(Pens.Black, i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(FI_min * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D, i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(iggps7 * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D)
                     End If
                 End If
             Next

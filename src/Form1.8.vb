@@ -357,12 +357,14 @@ Partial Public Class Form1
                 wait_counter = 0
                 If wait_counter <= 8 Then wait_counter = 8 - wait_counter
 
-                ' These four fields are always sent with these fixed values, whatever was read
-                ' from the controller.
-                Form2.ClunkKeyNum.Value = 10
-                Form2.ClunkIndex.Value = 10
-                Form2.ComboBox1.SelectedIndex = 0
-                Form2.ComboBox2.SelectedIndex = 1
+                ' Outside maintenance mode, where these four fields are hidden, they are sent with
+                ' these fixed values, whatever was read from the controller.
+                If Text.IndexOf("メンテナンス") < 0 Then
+                    Form2.ClunkKeyNum.Value = 10
+                    Form2.ClunkIndex.Value = 10
+                    Form2.ComboBox1.SelectedIndex = 0
+                    Form2.ComboBox2.SelectedIndex = 1
+                End If
 
                 LimitRPM = Form2.LimitRPM.SelectedIndex + 89
                 If LimitRPM > 150 Then LimitRPM = 150

@@ -5,7 +5,7 @@ Public Class Form2
         Dim g As Graphics = e.Graphics
         ' Text is read as a 0–5 value scaled to the 256-pixel box: 5 fills 255 px, 2.5 fills 127.5
         ' px. Text that is not a number makes Single.Parse throw during paint.
-        g.FillRectangle(New SolidBrush(Color.Red), 0, 0, (Single.Parse(TPSvalue.Text) / 5) * 255, 30)
+        g.FillRectangle(Brushes.Red, 0, 0, (Single.Parse(TPSvalue.Text) / 5) * 255, 30)
     End Sub
 
     Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged
@@ -30,7 +30,7 @@ Public Class Form2
     Private Sub PictureBox2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles AVPgraph.Paint
         Dim g As Graphics = e.Graphics
         ' Same 0–5 scaling as the throttle bar.
-        g.FillRectangle(New SolidBrush(Color.Blue), 0, 0, (Single.Parse(AVPvalue.Text) / 5) * 255, 30)
+        g.FillRectangle(Brushes.Blue, 0, 0, (Single.Parse(AVPvalue.Text) / 5) * 255, 30)
     End Sub
 
     Private Sub ETSgraph_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)

@@ -108,19 +108,19 @@ Public Class Form4
             Else
                 '目盛の色変更
                 gr.DrawLine( _
-                    New Pen(Color.LightGray, 1), _
+                    Pens.LightGray, _
                     0, graphBottom - 1 - CInt((i - lowerValue) * graphBottom / range), _
                     graphWidth, graphBottom - 1 - CInt((i - lowerValue) * graphBottom / range))
                 '長さ変更
-                If i Mod 0.1 = 0 Then
+                If Math.Round(i * 100) Mod 10 = 0 Then
                     gr.DrawLine( _
-                        New Pen(Color.Black, 1), _
+                        Pens.Black, _
                         0, graphBottom - 1 - CInt( _
                         (i - lowerValue) * graphBottom / range), _
                         5, graphBottom - 1 - CInt((i - lowerValue) * graphBottom / range))
                 Else
                     gr.DrawLine( _
-                        New Pen(Color.Black, 1), _
+                        Pens.Black, _
                         0, graphBottom - 1 - CInt( _
                         (i - lowerValue) * graphBottom / range), _
                         2, graphBottom - 1 - CInt((i - lowerValue) * graphBottom / range))
@@ -135,11 +135,11 @@ Public Class Form4
         For j = 0 To loopNum
             If j > 0 Then '0の目盛りを描画しない。
                 gr.DrawLine( _
-               New Pen(Color.LightGray, 1), _
+               Pens.LightGray, _
                CInt(j * graphWidth / loopNum), graphBottom, _
                CInt(j * graphWidth / loopNum), 0)
                 gr.DrawLine( _
-                   New Pen(Color.Black, 1), _
+                   Pens.Black, _
                    CInt(j * graphWidth / loopNum), graphBottom, _
                    CInt(j * graphWidth / loopNum), graphBottom - 5)
             End If
@@ -162,14 +162,16 @@ Public Class Form4
                     (Convert.ToSingle(EngineTemp(j + 1).Value) - lowerValue) _
                     * graphBottom / range)
 
-                gr.DrawLine( _
-                        New Pen(Color.Blue, 3), _
-                        x1, y1, _
-                        x2, y2)
+                Using line As New Pen(Color.Blue, 3)
+                    gr.DrawLine( _
+                            line, _
+                            x1, y1, _
+                            x2, y2)
+                End Using
 
             End If
             gr.FillEllipse( _
-                                        New SolidBrush(Color.Black), _
+                                        Brushes.Black, _
                                         x1 - 3, y1 - 3, 6, 6)
         Next
 
@@ -198,25 +200,25 @@ Public Class Form4
             ' The 1.0 line, meaning no correction, is drawn full width in black as the reference.
             If i = 1 Then
                 gr.DrawLine( _
-                    New Pen(Color.Black, 1), _
+                    Pens.Black, _
                     0, graphBottom - 1 - CInt((i - lowerValue) * graphBottom / range), _
                     graphWidth, graphBottom - 1 - CInt((i - lowerValue) * graphBottom / range))
             Else
                 '目盛の色変更
                 gr.DrawLine( _
-                    New Pen(Color.LightGray, 1), _
+                    Pens.LightGray, _
                     0, graphBottom - 1 - CInt((i - lowerValue) * graphBottom / range), _
                     graphWidth, graphBottom - 1 - CInt((i - lowerValue) * graphBottom / range))
                 '長さ変更
-                If i Mod 0.1 = 0 Then
+                If Math.Round(i * 100) Mod 10 = 0 Then
                     gr.DrawLine( _
-                        New Pen(Color.Black, 1), _
+                        Pens.Black, _
                         0, graphBottom - 1 - CInt( _
                         (i - lowerValue) * graphBottom / range), _
                         5, graphBottom - 1 - CInt((i - lowerValue) * graphBottom / range))
                 Else
                     gr.DrawLine( _
-                        New Pen(Color.Black, 1), _
+                        Pens.Black, _
                         0, graphBottom - 1 - CInt( _
                         (i - lowerValue) * graphBottom / range), _
                         2, graphBottom - 1 - CInt((i - lowerValue) * graphBottom / range))
@@ -231,11 +233,11 @@ Public Class Form4
         For j = 0 To loopNum
             If j > 0 Then '0の目盛りを描画しない。
                 gr.DrawLine( _
-               New Pen(Color.LightGray, 1), _
+               Pens.LightGray, _
                CInt(j * graphWidth / loopNum), graphBottom, _
                CInt(j * graphWidth / loopNum), 0)
                 gr.DrawLine( _
-                   New Pen(Color.Black, 1), _
+                   Pens.Black, _
                    CInt(j * graphWidth / loopNum), graphBottom, _
                    CInt(j * graphWidth / loopNum), graphBottom - 5)
             End If
@@ -256,14 +258,16 @@ Public Class Form4
                     (Convert.ToSingle(AirTemp(j + 1).Value) - lowerValue) _
                     * graphBottom / range)
 
-                gr.DrawLine( _
-                        New Pen(Color.Blue, 3), _
-                        x1, y1, _
-                        x2, y2)
+                Using line As New Pen(Color.Blue, 3)
+                    gr.DrawLine( _
+                            line, _
+                            x1, y1, _
+                            x2, y2)
+                End Using
 
             End If
             gr.FillEllipse( _
-                                        New SolidBrush(Color.Black), _
+                                        Brushes.Black, _
                                         x1 - 3, y1 - 3, 6, 6)
         Next
 
@@ -297,19 +301,19 @@ Public Class Form4
             Else
                 '目盛の色変更
                 gr.DrawLine( _
-                    New Pen(Color.LightGray, 1), _
+                    Pens.LightGray, _
                     0, graphBottom - 1 - CInt((i - lowerValue) * graphBottom / range), _
                     graphWidth, graphBottom - 1 - CInt((i - lowerValue) * graphBottom / range))
                 '長さ変更
                 If i Mod 1 = 0 Then
                     gr.DrawLine( _
-                        New Pen(Color.Black, 1), _
+                        Pens.Black, _
                         0, graphBottom - 1 - CInt( _
                         (i - lowerValue) * graphBottom / range), _
                         5, graphBottom - 1 - CInt((i - lowerValue) * graphBottom / range))
                 Else
                     gr.DrawLine( _
-                        New Pen(Color.Black, 1), _
+                        Pens.Black, _
                         0, graphBottom - 1 - CInt( _
                         (i - lowerValue) * graphBottom / range), _
                         2, graphBottom - 1 - CInt((i - lowerValue) * graphBottom / range))
@@ -326,11 +330,11 @@ Public Class Form4
                 ' The literal 6 equals loopNum. Change both together, or the line ends will not
                 ' meet the ticks.
                 gr.DrawLine( _
-               New Pen(Color.LightGray, 1), _
+               Pens.LightGray, _
                CInt(j * graphWidth / loopNum), graphBottom, _
                CInt(j * graphWidth / 6), 0)
                 gr.DrawLine( _
-                   New Pen(Color.Black, 1), _
+                   Pens.Black, _
                    CInt(j * graphWidth / loopNum), graphBottom, _
                    CInt(j * graphWidth / 6), graphBottom - 5)
             End If
@@ -351,14 +355,16 @@ Public Class Form4
                     (Convert.ToSingle(BatteryVolt(j + 1).Value) - lowerValue) _
                     * graphBottom / range)
 
-                gr.DrawLine( _
-                        New Pen(Color.Blue, 3), _
-                        x1, y1, _
-                        x2, y2)
+                Using line As New Pen(Color.Blue, 3)
+                    gr.DrawLine( _
+                            line, _
+                            x1, y1, _
+                            x2, y2)
+                End Using
 
             End If
             gr.FillEllipse( _
-                                        New SolidBrush(Color.Black), _
+                                        Brushes.Black, _
                                         x1 - 3, y1 - 3, 6, 6)
         Next
 

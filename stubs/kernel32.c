@@ -3,9 +3,10 @@
  * unit on the other end of the port, so that the program runs off Windows. Mono finds it as
  * libkernel32.so beside the program; the build compiles it there on non-Windows machines.
  *
- * CreateFile of \\.\NAME opens the unit on port NAME. The ports served are named in the
- * environment variable UNIT_STUB_PORTS (comma-separated, default COM3), and the unit answers
- * `0` with UNIT_STUB_ID (default HP1001). Each unit answers the commands listed in
+ * CreateFile of \\.\NAME opens the unit on port NAME; as on Windows, a port that is open
+ * does not open again until CloseHandle. The ports served are named in the environment
+ * variable UNIT_STUB_PORTS (comma-separated, default COM3), and the unit answers `0` with
+ * UNIT_STUB_ID (default HP1001). Each unit answers the commands listed in
  * shared/unit-protocol.md from its own state, which it keeps for the life of the program:
  * map memory, 16 settings banks, program flash, analog readings, comparator inputs and counters.
  * One WriteFile carries one command; its reply waits until ReadFile or PurgeComm takes it.
@@ -205,6 +206,8 @@ int CreateFileA(const char *name, int access, int share, void *security, int dis
         name += 4;
     for (i = 0; i < nunits; i++) {
         if (strcmp(units[i].name, name) == 0) {
+            if (units[i].open)
+                return -1;
             units[i].open = 1;
             units[i].replylen = 0;
             return HANDLE_BASE + i;

@@ -104,6 +104,16 @@ Public Class EditTests
                 Click(main, "貼り付けToolStripMenuItem2")
                 Assert.True(answers.Has("このデータは貼り付けられません(abc)"))
                 Assert.Equal(CSng(-1000), CSng(dgv.Item(0, 0).Value))
+                ' More fields or lines than the grid has room for from the selection.
+                Clipboard.SetText("1" & vbTab & "2" & vbTab & "3")
+                SelectCells(dgv, 27, 0, 28, 0)
+                Click(main, "貼り付けVToolStripMenuItem")
+                Assert.True(answers.Has("このデータは貼り付けられません(列オーバー)"))
+                Clipboard.SetText("1" & vbCrLf & "2" & vbCrLf & "3")
+                SelectCells(dgv, 0, 19, 0, 20)
+                Click(main, "貼り付けVToolStripMenuItem")
+                Assert.True(answers.Has("このデータは貼り付けられません(行オーバー)"))
+                Assert.Equal({-973.0F, 900.0F}, {CSng(dgv.Item(27, 0).Value), CSng(dgv.Item(0, 19).Value)})
             End Using
         Finally
             Finish(main)

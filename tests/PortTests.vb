@@ -44,9 +44,13 @@ Public Class PortTests
                 Click(main, "ポート検索")
                 Click(main, "接続")
                 Assert.True(answers.Has("本体と接続できません" & vbLf & "機種違い"))
+                Assert.Equal("未接続", Part(main, "LabelSTATUS").Text)
+                Assert.False(Part(main, "読込").Enabled)
+                ' The refused unit's port was let go, so the right unit on it connects.
+                Environment.SetEnvironmentVariable("UNIT_STUB_ID", Nothing)
+                Click(main, "接続")
+                Assert.Equal("接続中", Part(main, "LabelSTATUS").Text)
             End Using
-            Assert.Equal("未接続", Part(main, "LabelSTATUS").Text)
-            Assert.False(Part(main, "読込").Enabled)
         Finally
             Environment.SetEnvironmentVariable("UNIT_STUB_ID", Nothing)
             Finish(main)

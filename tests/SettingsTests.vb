@@ -51,6 +51,17 @@ Public Class SettingsTests
                 End Sub,
                 Sub(f) shown = Part(f, "TrackBar1").Value & " " & Part(f, "NumericUpDown2").Value & " " & Part(f, "LimitRPM").Text & " " & Part(f, "PinfoLabel14").Text.Substring(0, 11))
             Assert.Equal("20 15 10100rpm UNIT HP1001", shown)
+            ' In maintenance mode the dialog shows, and saves, four more fields.
+            main.Text &= " メンテナンス"
+            SaveThenReopen(Of eBREAKER_PCX_DAT.Form2)(main, "本体設定", "本体設定", "設定値を本体に保存しました",
+                Sub(f)
+                    Part(f, "ClunkKeyNum").Value = 15
+                    Part(f, "ClunkIndex").Value = 5
+                    Part(f, "ComboBox1").SelectedIndex = 1
+                    Part(f, "ComboBox2").SelectedIndex = 0
+                End Sub,
+                Sub(f) shown = Part(f, "ClunkKeyNum").Value & " " & Part(f, "ClunkIndex").Value & " " & Part(f, "ComboBox1").SelectedIndex & " " & Part(f, "ComboBox2").SelectedIndex)
+            Assert.Equal("15 5 1 0", shown)
         Finally
             Finish(main)
         End Try

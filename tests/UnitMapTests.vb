@@ -24,8 +24,8 @@ Public Class UnitMapTests
                     Assert.Equal(fullMap(column, row), CSng(Grid(main, 1).Item(column, row).Value))
                 Next
             Next
-            Assert.Equal("メモSUB1", Part(main, "CommentBox_Sub").Text.TrimEnd(ChrW(0)))
-            Assert.Equal("FULLmemo", Part(main, "CommentBox_Full").Text.TrimEnd(ChrW(0)))
+            Assert.Equal("メモSUB1", Part(main, "CommentBox_Sub").Text)
+            Assert.Equal("FULLmemo", Part(main, "CommentBox_Full").Text)
             Assert.Equal("", Part(main, "filename").Text)
         Finally
             Finish(main)
@@ -84,17 +84,30 @@ Public Class UnitMapTests
     End Sub
 
     <Fact>
-    Public Sub CancelStopsAReadBetweenRowsAndTheNextReadRuns()
+    Public Sub CancelStopsATransferBetweenRowsAndTheNextReadRuns()
+        Dim path As String = MapFile(Pattern(-2000, 2000, 7), Pattern(0, 12000, 8), "a", "b")
         Dim main As Form = Connected()
         Try
-            Using answers As New Answers(Sub()
-                                             Dim progress As Form = OpenForm(Of eBREAKER_PCX_DAT.ProgDialog)()
-                                             If progress IsNot Nothing AndAlso Part(progress, "ProgressBar1").Value >= 5 Then Click(progress, "Cancel_Button")
-                                         End Sub) With {.WhileTalking = True}
+            Using answers As New Answers() With {.WhileTalking = True}
+                ' The unit holds the file's maps, so the verify below can only end by its cancel.
+                Run(main, "writedata", path)
+                answers.Shown.Clear()
+                answers.OnTick = Sub()
+                                     Dim progress As Form = OpenForm(Of eBREAKER_PCX_DAT.ProgDialog)()
+                                     If progress IsNot Nothing AndAlso Part(progress, "ProgressBar1").Value >= 5 Then Click(progress, "Cancel_Button")
+                                 End Sub
                 Click(main, "読込")
                 Assert.True(answers.Has("データ読込中断"))
                 Assert.False(answers.Has("データ読込完了"))
                 Assert.Null(OpenForm(Of eBREAKER_PCX_DAT.ProgDialog)())
+                answers.Files.Enqueue(path)
+                Click(main, "書込")
+                Assert.True(answers.Has("データ書込中断"))
+                Assert.False(answers.Has("データ書込完了"))
+                answers.Files.Enqueue(path)
+                Click(main, "照合")
+                Assert.True(answers.Has("データ照合中断"))
+                Assert.False(answers.Has("データ照合完了"))
                 answers.OnTick = Nothing
                 Click(main, "読込")
                 Assert.True(answers.Has("データ読込完了"))
