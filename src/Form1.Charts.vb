@@ -40,8 +40,8 @@ Partial Public Class Form1
             Yrate = Yrate_2D_Sub
             Mydatagrid = DataGridViewUserControl2
         Else
-            FI_min = 0
-            FI_max = 12000
+            FI_min = FI_min_Full
+            FI_max = FI_max_Full
             Yoffset = Yoffset_2D_Full
             Mydatagrid = DataGridViewUserControl1
             Yrate = Yrate_2D_Full
@@ -157,8 +157,8 @@ Partial Public Class Form1
             Ystep = YStep_3D_SUB
 
         Else
-            FI_min = 0
-            FI_max = 12000
+            FI_min = FI_min_Full
+            FI_max = FI_max_Full
             Mydatagrid = DataGridViewUserControl1
             Yoffset = Yoffset_3D_Full
             Yrate = Yrate_3d_Full

@@ -145,8 +145,8 @@ Partial Public Class Form1
         ComboBoxReferTh.SelectedIndex = 0
         倍率値.SelectedIndex = 5
         増減値.SelectedIndex = 2
-        値変更値.Maximum = 2000
-        値変更値.Minimum = -2000
+        値変更値.Maximum = FI_max_Sub
+        値変更値.Minimum = FI_min_Sub
 
         Dim bovalue
         Dim rgvalue

@@ -418,8 +418,8 @@ Partial Public Class Form1
         DataGridViewUserControl2.Visible = True
         CommentBox_Full.Visible = False
         CommentBox_Sub.Visible = True
-        値変更値.Maximum = 2000
-        値変更値.Minimum = -2000
+        値変更値.Maximum = FI_max_Sub
+        値変更値.Minimum = FI_min_Sub
         ' Redraws the picture boxes so they match the newly visible grid.
         PictureBox2.Refresh()
         PictureBox5.Refresh()
@@ -435,8 +435,8 @@ Partial Public Class Form1
         DataGridViewUserControl2.Visible = False
         CommentBox_Full.Visible = True
         CommentBox_Sub.Visible = False
-        値変更値.Maximum = 12000
-        値変更値.Minimum = 0
+        値変更値.Maximum = FI_max_Full
+        値変更値.Minimum = FI_min_Full
         PictureBox2.Refresh()
         PictureBox5.Refresh()
     End Sub

@@ -265,7 +265,7 @@ Partial Public Class Form1
         ElseIf Not IsNumeric(e.FormattedValue.ToString()) Then
             grid.CancelEdit()
             e.Cancel = True
-        ElseIf CDbl(e.FormattedValue.ToString()) < 0 Or CDbl(e.FormattedValue.ToString()) > 12000 Then
+        ElseIf CDbl(e.FormattedValue.ToString()) < FI_min_Full Or CDbl(e.FormattedValue.ToString()) > FI_max_Full Then
             grid.CancelEdit()
             e.Cancel = True
 

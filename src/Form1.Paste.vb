@@ -12,7 +12,7 @@ Partial Public Class Form1
         Dim i_XG_Is_On_Update(20) As Boolean '更新する行を識別する配列
         Dim UpdateXG_Num As Integer = 0 '更新する行
 
-        Dim Update_Col(28) As Boolean '更新する列を識別する配列
+        Dim Update_Col(SPDCOLUM) As Boolean '更新する列を識別する配列
         Dim Update_Col_Num As Integer = 0 '更新する列
 
         Dim CLIPbuf_Cols As String = Clipboard.GetText

@@ -11,12 +11,12 @@ Partial Public Class Form1
 		' The checked menu item picks both the grid and its limits: grid 2 allows -2000 to 2000,
 		' and grid 1 allows 0 to 12000.
 		If サブコン時燃料編集ToolStripMenuItem.Checked = True Then
-			Minx = -2000
-			Maxx = 2000
+			Minx = FI_min_Sub
+			Maxx = FI_max_Sub
 			DGview = DataGridViewUserControl2
 		Else
-			Minx = 0
-			Maxx = 12000
+			Minx = FI_min_Full
+			Maxx = FI_max_Full
 			DGview = DataGridViewUserControl1
 		End If
 		

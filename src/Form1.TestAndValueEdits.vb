@@ -206,12 +206,12 @@ Partial Public Class Form1
         ' Sub-controller fuel edits grid 2 within -2000 to 2000. The main map edits grid 1 within
         ' 0 to 12000.
         If サブコン時燃料編集ToolStripMenuItem.Checked Then
-            minv = -2000
-            maxv = 2000
+            minv = FI_min_Sub
+            maxv = FI_max_Sub
             dgv = DataGridViewUserControl2
         Else
-            minv = 0
-            maxv = 12000
+            minv = FI_min_Full
+            maxv = FI_max_Full
             dgv = DataGridViewUserControl1
         End If
 
@@ -246,12 +246,12 @@ Partial Public Class Form1
         Dim dgv As DataGridView
 
         If サブコン時燃料編集ToolStripMenuItem.Checked Then
-            minv = -2000
-            maxv = 2000
+            minv = FI_min_Sub
+            maxv = FI_max_Sub
             dgv = DataGridViewUserControl2
         Else
-            minv = 0
-            maxv = 12000
+            minv = FI_min_Full
+            maxv = FI_max_Full
             dgv = DataGridViewUserControl1
         End If
 
@@ -278,12 +278,12 @@ Partial Public Class Form1
         Dim dgv As DataGridView
 
         If サブコン時燃料編集ToolStripMenuItem.Checked Then
-            minv = -2000
-            maxv = 2000
+            minv = FI_min_Sub
+            maxv = FI_max_Sub
             dgv = DataGridViewUserControl2
         Else
-            minv = 0
-            maxv = 12000
+            minv = FI_min_Full
+            maxv = FI_max_Full
             dgv = DataGridViewUserControl1
         End If
 
@@ -311,12 +311,12 @@ Partial Public Class Form1
         Dim dgv As DataGridView
 
         If サブコン時燃料編集ToolStripMenuItem.Checked Then
-            minv = -2000
-            maxv = 2000
+            minv = FI_min_Sub
+            maxv = FI_max_Sub
             dgv = DataGridViewUserControl2
         Else
-            minv = 0
-            maxv = 12000
+            minv = FI_min_Full
+            maxv = FI_max_Full
             dgv = DataGridViewUserControl1
         End If
 
@@ -407,12 +407,12 @@ Partial Public Class Form1
         Dim t As ToolStripMenuItem
 
         If サブコン時燃料編集ToolStripMenuItem.Checked Then
-            minv = -2000
-            maxv = 2000
+            minv = FI_min_Sub
+            maxv = FI_max_Sub
             dgv = DataGridViewUserControl2
         Else
-            minv = 0
-            maxv = 12000
+            minv = FI_min_Full
+            maxv = FI_max_Full
             dgv = DataGridViewUserControl1
         End If
 
@@ -442,12 +442,12 @@ Partial Public Class Form1
         Dim t As ToolStripMenuItem
 
         If サブコン時燃料編集ToolStripMenuItem.Checked Then
-            minv = -2000
-            maxv = 2000
+            minv = FI_min_Sub
+            maxv = FI_max_Sub
             dgv = DataGridViewUserControl2
         Else
-            minv = 0
-            maxv = 12000
+            minv = FI_min_Full
+            maxv = FI_max_Full
             dgv = DataGridViewUserControl1
         End If
 

@@ -19,8 +19,8 @@ Partial Public Class Form1
         ElseIf (e.FormattedValue.ToString().Length > 6) Then
             dgv.CancelEdit()
             e.Cancel = True
-        ElseIf Val(e.FormattedValue.ToString) < -2000 Or _
-          2000 < Val(e.FormattedValue.ToString) Then
+        ElseIf Val(e.FormattedValue.ToString) < FI_min_Sub Or _
+          FI_max_Sub < Val(e.FormattedValue.ToString) Then
             dgv.CancelEdit()
             e.Cancel = True
         ElseIf e.FormattedValue.ToString() = "-" Then
