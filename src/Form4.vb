@@ -327,16 +327,14 @@ Public Class Form4
         'グラフ横軸を描画
         For j = 0 To loopNum
             If j > 0 Then '0の目盛りを描画しない。
-                ' The literal 6 equals loopNum. Change both together, or the line ends will not
-                ' meet the ticks.
                 gr.DrawLine( _
                Pens.LightGray, _
                CInt(j * graphWidth / loopNum), graphBottom, _
-               CInt(j * graphWidth / 6), 0)
+               CInt(j * graphWidth / loopNum), 0)
                 gr.DrawLine( _
                    Pens.Black, _
                    CInt(j * graphWidth / loopNum), graphBottom, _
-                   CInt(j * graphWidth / 6), graphBottom - 5)
+                   CInt(j * graphWidth / loopNum), graphBottom - 5)
             End If
 
         Next j
