@@ -411,7 +411,7 @@ Partial Public Class Form1
     ''' Switches to the sub-controller fuel view. The change step allows negative values from -2000
     ''' to 2000.
     ''' </summary>
-    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles サブコン時燃料編集ToolStripMenuItem.Click
+    Private Sub サブコン時燃料編集_Click(sender As Object, e As EventArgs) Handles サブコン時燃料編集ToolStripMenuItem.Click
         サブコン時燃料編集ToolStripMenuItem.Checked = True
         リミット燃料編集ToolStripMenuItem.Checked = False
         DataGridViewUserControl1.Visible = False
@@ -428,7 +428,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Switches to the limit fuel view, where the change step runs from 0 to 12000.
     ''' </summary>
-    Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles リミット燃料編集ToolStripMenuItem.Click
+    Private Sub リミット燃料編集_Click(sender As Object, e As EventArgs) Handles リミット燃料編集ToolStripMenuItem.Click
         サブコン時燃料編集ToolStripMenuItem.Checked = False
         リミット燃料編集ToolStripMenuItem.Checked = True
         DataGridViewUserControl1.Visible = True
@@ -503,7 +503,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub 初期値読込ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 初期値保存ToolStripMenuItem.Click
+    Private Sub 初期値保存ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 初期値保存ToolStripMenuItem.Click
         Dim result As DialogResult
 
         'Read Dialog用オブジェクトを作成する

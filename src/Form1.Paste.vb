@@ -245,7 +245,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles スロポジ軸反転.CheckedChanged, スロポジ軸反転ToolStripMenuItem.Click
+    Private Sub スロポジ軸反転_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles スロポジ軸反転.CheckedChanged, スロポジ軸反転ToolStripMenuItem.Click
         ' Setting Checked raises CheckedChanged again, so this re-enters with the checkbox as
         ' sender before continuing.
         If sender Is スロポジ軸反転ToolStripMenuItem Then

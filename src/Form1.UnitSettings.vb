@@ -526,7 +526,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ComboBoxReferMap_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 倍率値.SelectedIndexChanged, 増減値.SelectedIndexChanged
+    Private Sub 倍率値増減値_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 倍率値.SelectedIndexChanged, 増減値.SelectedIndexChanged
         PictureBox2.Refresh()
 
     End Sub

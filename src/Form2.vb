@@ -1,7 +1,7 @@
 Public Class Form2
 
 #Region "TPS画像生成"
-    Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles TPSgraph.Paint
+    Private Sub TPSgraph_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles TPSgraph.Paint
         Dim g As Graphics = e.Graphics
         ' Text is read as a 0–5 value scaled to the 256-pixel box: 5 fills 255 px, 2.5 fills 127.5
         ' px. Text that is not a number makes Single.Parse throw during paint.
@@ -27,7 +27,7 @@ Public Class Form2
     End Sub
 #End Region
 
-    Private Sub PictureBox2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles AVPgraph.Paint
+    Private Sub AVPgraph_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles AVPgraph.Paint
         Dim g As Graphics = e.Graphics
         ' Same 0–5 scaling as the throttle bar.
         g.FillRectangle(Brushes.Blue, 0, 0, (Single.Parse(AVPvalue.Text) / 5) * 255, 30)
