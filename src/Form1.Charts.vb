@@ -331,18 +331,12 @@ Partial Public Class Form1
     ''' 1000 after rounding, with red from 11 thousand up.
     ''' </summary>
     Private Function igtocolor(ByVal num As Integer, ByVal r As Integer)
-        Dim FI_MaxC As Object
         If サブコン時燃料編集ToolStripMenuItem.Checked = True Then
-            If num < 0 Then
-                FI_MaxC = FI_max_Sub
-            Else
-                FI_MaxC = FI_max_Sub
-            End If
 
             ' The sign is ignored, so equal positive and negative corrections share a colour. 2000
             ' maps to index 255, and -1000 gives 127.5, which becomes 128 as an index. ans needs
             ' 256 entries.
-            Return ans(Math.Abs(num) / (FI_MaxC / 255))
+            Return ans(Math.Abs(num) / (FI_max_Sub / 255))
         Else
             'シンプル版
             num = num / 1000

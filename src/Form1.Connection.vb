@@ -148,25 +148,18 @@ Partial Public Class Form1
         値変更値.Maximum = FI_max_Sub
         値変更値.Minimum = FI_min_Sub
 
-        Dim bovalue
-        Dim rgvalue
-        Dim gbvalue
-
         ' ans is a 256-step colour scale. 0..63 fade blue to green (a = 63 gives 0,252,3), and
         ' 64..127 raise red toward yellow. 128..255 lower green from 255 to 1, ending at red.
         ' Element 256 is not set here.
         ReDim ans(256)
         For a = 0 To 63
-            bovalue = a * 4
-            ans(a) = Color.FromArgb(255, 0, bovalue, 255 - bovalue)
+            ans(a) = Color.FromArgb(255, 0, a * 4, 255 - a * 4)
         Next
         For a = 0 To 63
-            rgvalue = a * 4
-            ans(a + 64) = Color.FromArgb(255, rgvalue, 255, 0)
+            ans(a + 64) = Color.FromArgb(255, a * 4, 255, 0)
         Next
         For a = 0 To 127
-            gbvalue = 255 - a * 2
-            ans(a + 128) = Color.FromArgb(255, 255, gbvalue, 0)
+            ans(a + 128) = Color.FromArgb(255, 255, 255 - a * 2, 0)
         Next
 
     End Sub
@@ -290,7 +283,7 @@ Partial Public Class Form1
             ' &HC0000000 asks for read and write access and share mode 0 opens the port
             ' exclusively. 3 is OPEN_EXISTING and 128 is FILE_ATTRIBUTE_NORMAL. The "\\.\" prefix
             ' lets names above COM9 open, and -1 is INVALID_HANDLE_VALUE.
-            hComm = CreateFile("\\.\" & CommName, CInt(&HC0000000), 0, IntPtr.Zero, 3, 128, IntPtr.Zero)
+            hComm = CreateFile("\\.\" & CommName, &HC0000000, 0, IntPtr.Zero, 3, 128, IntPtr.Zero)
             If hComm = -1 Then
                 wf = "接続不可"
             Else
@@ -433,7 +426,6 @@ Partial Public Class Form1
 
     Private Sub 読込_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 読込.Click, 読込ToolStripMenuItem.Click
         Dim ret As DialogResult
-        Dim OpenFileDialog1 As New OpenFileDialog
 
 
         If LabelSTATUS.Text <> "接続中" Then

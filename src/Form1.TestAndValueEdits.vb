@@ -64,16 +64,16 @@ Partial Public Class Form1
 
             ' Each analog field is four ASCII hex digits scaled by 1/256. Assigning the Double to
             ' an Integer rounds half to even, so "1A80" (6784) becomes 26.5 and then 26.
-            temp = Int32.Parse(Chr(CInt(rDATA(0))) & Chr(CInt(rDATA(1))) & Chr(CInt(rDATA(2))) & Chr(CInt(rDATA(3))), NumberStyles.HexNumber) / 256.0#
+            temp = Int32.Parse(Chr(rDATA(0)) & Chr(rDATA(1)) & Chr(rDATA(2)) & Chr(rDATA(3)), NumberStyles.HexNumber) / 256.0#
             ' "FFFF" gives 255.996, which rounds to 256, so every field is capped at 255.
             If temp >= 255 Then temp = 255
-            o2 = Int32.Parse(Chr(CInt(rDATA(4))) & Chr(CInt(rDATA(5))) & Chr(CInt(rDATA(6))) & Chr(CInt(rDATA(7))), NumberStyles.HexNumber) / 256.0#
+            o2 = Int32.Parse(Chr(rDATA(4)) & Chr(rDATA(5)) & Chr(rDATA(6)) & Chr(rDATA(7)), NumberStyles.HexNumber) / 256.0#
             If o2 >= 255 Then o2 = 255
-            lamda = Int32.Parse(Chr(CInt(rDATA(8))) & Chr(CInt(rDATA(9))) & Chr(CInt(rDATA(10))) & Chr(CInt(rDATA(11))), NumberStyles.HexNumber) / 256.0#
+            lamda = Int32.Parse(Chr(rDATA(8)) & Chr(rDATA(9)) & Chr(rDATA(10)) & Chr(rDATA(11)), NumberStyles.HexNumber) / 256.0#
             If lamda >= 255 Then lamda = 255
-            WTF = Int32.Parse(Chr(CInt(rDATA(12))) & Chr(CInt(rDATA(13))) & Chr(CInt(rDATA(14))) & Chr(CInt(rDATA(15))), NumberStyles.HexNumber) / 256.0#
+            WTF = Int32.Parse(Chr(rDATA(12)) & Chr(rDATA(13)) & Chr(rDATA(14)) & Chr(rDATA(15)), NumberStyles.HexNumber) / 256.0#
             If WTF >= 255 Then WTF = 255
-            analog5 = Int32.Parse(Chr(CInt(rDATA(16))) & Chr(CInt(rDATA(17))) & Chr(CInt(rDATA(18))) & Chr(CInt(rDATA(19))), NumberStyles.HexNumber) / 256.0#
+            analog5 = Int32.Parse(Chr(rDATA(16)) & Chr(rDATA(17)) & Chr(rDATA(18)) & Chr(rDATA(19)), NumberStyles.HexNumber) / 256.0#
             If analog5 >= 255 Then analog5 = 255
 
             Form3.Label5.Text = temp
@@ -91,7 +91,7 @@ Partial Public Class Form1
                 Exit Do
             End If
 
-            comp = Int32.Parse(Chr(CInt(rDATA(0))) & Chr(CInt(rDATA(1))), NumberStyles.HexNumber)
+            comp = Int32.Parse(Chr(rDATA(0)) & Chr(rDATA(1)), NumberStyles.HexNumber)
 
             ' The comparator inputs are active-low. A clear bit 7 or bit 6 reads ON, so a reply of
             ' "80" shows Label10 OFF and Label11 ON.
@@ -125,10 +125,10 @@ Partial Public Class Form1
                     Exit Do
                 End If
 
-                pulse = Int32.Parse(Chr(CInt(rDATA(0))) & Chr(CInt(rDATA(1))) & Chr(CInt(rDATA(2))) & Chr(CInt(rDATA(3))), NumberStyles.HexNumber)
-                EngineSpeed = Int32.Parse(Chr(CInt(rDATA(4))) & Chr(CInt(rDATA(5))) & Chr(CInt(rDATA(6))) & Chr(CInt(rDATA(7))), NumberStyles.HexNumber)
-                Interrupt1 = Int32.Parse(Chr(CInt(rDATA(8))) & Chr(CInt(rDATA(9))) & Chr(CInt(rDATA(10))) & Chr(CInt(rDATA(11))), NumberStyles.HexNumber)
-                Interrupt2 = Int32.Parse(Chr(CInt(rDATA(12))) & Chr(CInt(rDATA(13))) & Chr(CInt(rDATA(14))) & Chr(CInt(rDATA(15))), NumberStyles.HexNumber)
+                pulse = Int32.Parse(Chr(rDATA(0)) & Chr(rDATA(1)) & Chr(rDATA(2)) & Chr(rDATA(3)), NumberStyles.HexNumber)
+                EngineSpeed = Int32.Parse(Chr(rDATA(4)) & Chr(rDATA(5)) & Chr(rDATA(6)) & Chr(rDATA(7)), NumberStyles.HexNumber)
+                Interrupt1 = Int32.Parse(Chr(rDATA(8)) & Chr(rDATA(9)) & Chr(rDATA(10)) & Chr(rDATA(11)), NumberStyles.HexNumber)
+                Interrupt2 = Int32.Parse(Chr(rDATA(12)) & Chr(rDATA(13)) & Chr(rDATA(14)) & Chr(rDATA(15)), NumberStyles.HexNumber)
 
                 Form3.Label7.Text = pulse
                 Form3.Label9.Text = EngineSpeed

@@ -295,14 +295,14 @@ Partial Public Class Form1
 
         ' Ignition adjustment is a 16-bit little-endian value in tenths. Byte 8 = 0x54 and byte 9
         ' = 0x01 give 340, which is 34.0, and the result is held to 0–60.
-        Ign_ADJ = CSng((rDATA(9) * 256 + rDATA(8)) / 10)
+        Ign_ADJ = (rDATA(9) * 256 + rDATA(8)) / 10
         If Ign_ADJ > 60 Then Ign_ADJ = 60
         If Ign_ADJ < 0 Then Ign_ADJ = 0
-        Form2.IGnitionADJ.Value = CType(Ign_ADJ, Decimal)
+        Form2.IGnitionADJ.Value = Ign_ADJ
 
         ' Stored in hundreds of RPM, so byte 95 is 9500.
-        NormalRPM = CInt(rDATA(10)) * 100
-        LimitRPM_RPM = CInt(rDATA(11)) * 100
+        NormalRPM = rDATA(10) * 100
+        LimitRPM_RPM = rDATA(11) * 100
 
         If NormalRPM > 16000 Then NormalRPM = 16000
         If NormalRPM < 0 Then LimitRPM_RPM = 0
@@ -382,8 +382,8 @@ Partial Public Class Form1
                 wDATA = wDATA & Strings.Right("0" & Hex(Form2.TrackBar2.Value), 2)
                 wDATA = wDATA & Strings.Right("0" & Hex(Form2.ClunkKeyNum.Value), 2)
                 wDATA = wDATA & Strings.Right("0" & Hex(Form2.ClunkIndex.Value), 2)
-                wDATA = wDATA & Strings.Right("0" & Hex(CInt(Form2.ComboBox1.SelectedIndex)), 2)
-                wDATA = wDATA & Strings.Right("0" & Hex(CInt(Form2.ComboBox2.SelectedIndex)), 2)
+                wDATA = wDATA & Strings.Right("0" & Hex(Form2.ComboBox1.SelectedIndex), 2)
+                wDATA = wDATA & Strings.Right("0" & Hex(Form2.ComboBox2.SelectedIndex), 2)
                 ' Written back in the same layout: 34.0 * 10 = 340 goes out as low byte 54, then
                 ' high byte 01.
                 wDATA = wDATA & Strings.Right("0" & Hex(Form2.IGnitionADJ.Value * 10 Mod 256), 2)
