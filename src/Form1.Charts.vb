@@ -258,10 +258,10 @@ Partial Public Class Form1
         graph.ResetTransform()
 
         '線の交差
-        Dim iggps4 As Single
-        Dim iggps5 As Single
-        Dim iggps6 As Single
-        Dim iggps7 As Single
+        Dim fiValue4 As Single
+        Dim fiValue5 As Single
+        Dim fiValue6 As Single
+        Dim fiValue7 As Single
         ' Quads are painted by throttle index, then by speed column. Later quads cover earlier
         ' ones where they overlap, so this loop order decides which faces stay visible. The grid
         ' needs at least 29 columns and 21 rows.
@@ -270,21 +270,21 @@ Partial Public Class Form1
                 ' With Treverse_3D off, rows are walked from 20 down to match the axis labels, so
                 ' row r is always labelled r*5 percent.
                 If Treverse_3D = True Then
-                    iggps4 = Mydatagrid(i, tv).Value
-                    iggps5 = Mydatagrid(i + 1, tv).Value
-                    iggps6 = Mydatagrid(i + 1, tv + 1).Value
-                    iggps7 = Mydatagrid(i, tv + 1).Value
+                    fiValue4 = Mydatagrid(i, tv).Value
+                    fiValue5 = Mydatagrid(i + 1, tv).Value
+                    fiValue6 = Mydatagrid(i + 1, tv + 1).Value
+                    fiValue7 = Mydatagrid(i, tv + 1).Value
                 Else
-                    iggps4 = Mydatagrid(i, 20 - tv).Value
-                    iggps5 = Mydatagrid(i + 1, 20 - tv).Value
-                    iggps6 = Mydatagrid(i + 1, 20 - tv - 1).Value
-                    iggps7 = Mydatagrid(i, 20 - tv - 1).Value
+                    fiValue4 = Mydatagrid(i, 20 - tv).Value
+                    fiValue5 = Mydatagrid(i + 1, 20 - tv).Value
+                    fiValue6 = Mydatagrid(i + 1, 20 - tv - 1).Value
+                    fiValue7 = Mydatagrid(i, 20 - tv - 1).Value
                 End If
                 ' CInt rounds heights to whole pixels before the offsets are added.
-                Dim ps4 As New PointF(i * Rstep_3D + tv * T3Dstep_3D + Xoffset_3D, CInt(iggps4 * Yrate) + tv * Tstep_3D + Yoffset + i * R3Dstep_3D)
-                Dim ps5 As New PointF((i + 1) * Rstep_3D + tv * T3Dstep_3D + Xoffset_3D, CInt(iggps5 * Yrate) + tv * Tstep_3D + Yoffset + (i + 1) * R3Dstep_3D)
-                Dim ps6 As New PointF((i + 1) * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(iggps6 * Yrate) + (tv + 1) * Tstep_3D + Yoffset + (i + 1) * R3Dstep_3D)
-                Dim ps7 As New PointF(i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(iggps7 * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D)
+                Dim ps4 As New PointF(i * Rstep_3D + tv * T3Dstep_3D + Xoffset_3D, CInt(fiValue4 * Yrate) + tv * Tstep_3D + Yoffset + i * R3Dstep_3D)
+                Dim ps5 As New PointF((i + 1) * Rstep_3D + tv * T3Dstep_3D + Xoffset_3D, CInt(fiValue5 * Yrate) + tv * Tstep_3D + Yoffset + (i + 1) * R3Dstep_3D)
+                Dim ps6 As New PointF((i + 1) * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(fiValue6 * Yrate) + (tv + 1) * Tstep_3D + Yoffset + (i + 1) * R3Dstep_3D)
+                Dim ps7 As New PointF(i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(fiValue7 * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D)
                 Dim psp = {ps4, ps5, ps6, ps7}
 
                 ' All four corners on one screen row make a zero-area quad. It is skipped
@@ -297,12 +297,12 @@ Partial Public Class Form1
                     Dim c1, c2, c3, c4 As Color
 
 
-                    ' Each corner takes the colour of its own value. igtocolor takes an Integer,
+                    ' Each corner takes the colour of its own value. fitocolor takes an Integer,
                     ' so values are rounded first.
-                    c1 = igtocolor(iggps4, i)
-                    c2 = igtocolor(iggps5, i + 1)
-                    c3 = igtocolor(iggps6, i + 1)
-                    c4 = igtocolor(iggps7, i)
+                    c1 = fitocolor(fiValue4, i)
+                    c2 = fitocolor(fiValue5, i + 1)
+                    c3 = fitocolor(fiValue6, i + 1)
+                    c4 = fitocolor(fiValue7, i)
 
                     aG.SurroundColors = New Color() {c1, c2, c3, c4}
 
@@ -316,10 +316,10 @@ Partial Public Class Form1
                     ' Vertical lines rise from the floor at column 0 on even rows and along row 20
                     ' on even columns, lining up with the axis labels.
                     If i = 0 And tv Mod 2 = 1 Then
-                        graph.DrawLine(Pens.Black, i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(FI_min * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D, i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(iggps7 * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D)
+                        graph.DrawLine(Pens.Black, i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(FI_min * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D, i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(fiValue7 * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D)
                     End If
                     If tv = 19 And i Mod 2 = 0 Then
-                        graph.DrawLine(Pens.Black, i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(FI_min * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D, i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(iggps7 * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D)
+                        graph.DrawLine(Pens.Black, i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(FI_min * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D, i * Rstep_3D + (tv + 1) * T3Dstep_3D + Xoffset_3D, CInt(fiValue7 * Yrate) + (tv + 1) * Tstep_3D + Yoffset + i * R3Dstep_3D)
                     End If
                 End If
             Next
@@ -330,7 +330,7 @@ Partial Public Class Form1
     ''' In sub mode the colour comes from ans by magnitude. In full mode there are fixed bands of
     ''' 1000 after rounding, with red from 11 thousand up.
     ''' </summary>
-    Private Function igtocolor(ByVal num As Integer, ByVal r As Integer)
+    Private Function fitocolor(ByVal num As Integer, ByVal r As Integer)
         If サブコン時燃料編集ToolStripMenuItem.Checked = True Then
 
             ' The sign is ignored, so equal positive and negative corrections share a colour. 2000

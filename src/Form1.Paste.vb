@@ -2,15 +2,15 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub 貼り付けVToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 貼り付けVToolStripMenuItem.Click, 貼り付けToolStripMenuItem.Click, 貼り付けToolStripMenuItem2.Click, 貼り付けToolStripMenuItem3.Click
-        Dim FXG As Single
+        Dim CellValue As Single
         Dim TmpDGV As DataGridView
 
         '貼り付けたいデータのある配列宣言
         Dim ClipArray_Row() As String '行を分割したもの
         Dim ClipArray_Col() As String '列を分割したもの
         ' Sizes match the 21 rows (0 to 20) and the SPDCOLUM + 1 columns scanned below.
-        Dim i_XG_Is_On_Update(20) As Boolean '更新する行を識別する配列
-        Dim UpdateXG_Num As Integer = 0 '更新する行
+        Dim Update_Row(20) As Boolean '更新する行を識別する配列
+        Dim Update_Row_Num As Integer = 0 '更新する行
 
         Dim Update_Col(SPDCOLUM) As Boolean '更新する列を識別する配列
         Dim Update_Col_Num As Integer = 0 '更新する列
@@ -29,7 +29,7 @@ Partial Public Class Form1
         CLIPbuf_Cols = CLIPbuf_Cols.TrimEnd(ControlChars.Lf)
         ClipArray_Row = CLIPbuf_Cols.Split(ControlChars.Lf)
 
-        FXG = 0
+        CellValue = 0
 
         '選択されているグリッドがどちらかを判断
         '選択されているグリッドを変数に設定
@@ -91,7 +91,7 @@ Partial Public Class Form1
                     End If
                     len_x += 1
                     If Cell_Cols <> "" Then
-                        If Not Single.TryParse(Cell_Cols, FXG) Then
+                        If Not Single.TryParse(Cell_Cols, CellValue) Then
                             MessageBox.Show("このデータは貼り付けられません(" & Cell_Cols & ")", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Return
                         End If
@@ -120,14 +120,14 @@ Partial Public Class Form1
                     Next
 
                     If Cnt_Cols = 29 Then
-                        i_XG_Is_On_Update(j) = True
-                        UpdateXG_Num += 1
+                        Update_Row(j) = True
+                        Update_Row_Num += 1
                     Else
-                        i_XG_Is_On_Update(j) = False
+                        Update_Row(j) = False
                     End If
                 Next
 
-                If UpdateXG_Num = 0 Then
+                If Update_Row_Num = 0 Then
                     MessageBox.Show("貼り付ける横列が一致しません", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return
                 End If
@@ -175,11 +175,11 @@ Partial Public Class Form1
                 For Each Cell_Cols As String In Cell_Rows.Split(ControlChars.Tab)
                     If Cell_Cols <> "" Then '空白セルの場合は何もしない
                         ' The text was already checked in the first pass. The cell receives the
-                        ' string, not FXG.
-                        Single.TryParse(Cell_Cols, FXG)
-                        If UpdateXG_Num > 0 Then '行でデータがある場合
+                        ' string, not CellValue.
+                        Single.TryParse(Cell_Cols, CellValue)
+                        If Update_Row_Num > 0 Then '行でデータがある場合
                             For j As Integer = 0 To 20
-                                If i_XG_Is_On_Update(j) Then
+                                If Update_Row(j) Then
                                     ' The same line is copied into every fully selected row. buf_x
                                     ' is the column index, and clip_x and clip_y are ignored.
                                     TmpDGV.Item(buf_x, j).value = Cell_Cols
@@ -219,17 +219,17 @@ Partial Public Class Form1
                 Dim TmpRow As DataGridViewRow = TmpDGV.Rows(buf_y)
                 ' The first field must be numeric. Any later field that does not parse is written
                 ' as 0.
-                If Not Single.TryParse(ClipArray_Col(0), FXG) Then
+                If Not Single.TryParse(ClipArray_Col(0), CellValue) Then
                     MessageBox.Show("このデータは貼り付けられません", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return
                 End If
 
                 InitFlag = False
                 For i As Integer = 0 To TmpRow.Cells.Count - 1
-                    If Not Single.TryParse(ClipArray_Col(i), FXG) Then
-                        FXG = 0
+                    If Not Single.TryParse(ClipArray_Col(i), CellValue) Then
+                        CellValue = 0
                     End If
-                    TmpRow.Cells(i).Value = FXG
+                    TmpRow.Cells(i).Value = CellValue
                 Next
                 InitFlag = True
 

@@ -7,7 +7,7 @@ Partial Public Class Form1
         Dim temp As Integer = 0
         Dim o2 As Integer = 0
         Dim lamda As Integer = 0
-        Dim WTF As Integer = 0
+        Dim analog4 As Integer = 0
         Dim analog5 As Integer = 0
         Dim comp As Integer = 0
         Dim pulse As Integer = 0
@@ -71,8 +71,8 @@ Partial Public Class Form1
             If o2 >= 255 Then o2 = 255
             lamda = Int32.Parse(Chr(rDATA(8)) & Chr(rDATA(9)) & Chr(rDATA(10)) & Chr(rDATA(11)), NumberStyles.HexNumber) / 256.0#
             If lamda >= 255 Then lamda = 255
-            WTF = Int32.Parse(Chr(rDATA(12)) & Chr(rDATA(13)) & Chr(rDATA(14)) & Chr(rDATA(15)), NumberStyles.HexNumber) / 256.0#
-            If WTF >= 255 Then WTF = 255
+            analog4 = Int32.Parse(Chr(rDATA(12)) & Chr(rDATA(13)) & Chr(rDATA(14)) & Chr(rDATA(15)), NumberStyles.HexNumber) / 256.0#
+            If analog4 >= 255 Then analog4 = 255
             analog5 = Int32.Parse(Chr(rDATA(16)) & Chr(rDATA(17)) & Chr(rDATA(18)) & Chr(rDATA(19)), NumberStyles.HexNumber) / 256.0#
             If analog5 >= 255 Then analog5 = 255
 
