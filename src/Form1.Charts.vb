@@ -1,4 +1,4 @@
-Imports System.io
+Imports System.IO
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

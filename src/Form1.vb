@@ -1,5 +1,5 @@
 Imports System.IO.Ports
-Imports System.Runtime.InteropServices             '←これを追加
+Imports System.Runtime.InteropServices
 Imports Microsoft.VisualBasic
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Form1
@@ -81,9 +81,9 @@ Partial Public Class Form1
     ''' Unlike the 2D settings, these are variables rather than constants, so they start at zero and
     ''' must be assigned before any 3D drawing uses them.
     ''' </summary>
-    Private Yoffset_3D_Sub As Integer                   '表示軸上側オフセット（画素）←これを設定
-    Private Yoffset_3D_Full As Integer                  '表示軸上側オフセット（画素）←これを設定
-    Private Xoffset_3D As Integer                       '表示軸アンテナ取付側オフセット（画素）←これを設定
+    Private Yoffset_3D_Sub As Integer                   '表示軸上側オフセット（画素）
+    Private Yoffset_3D_Full As Integer                  '表示軸上側オフセット（画素）
+    Private Xoffset_3D As Integer                       '表示軸アンテナ取付側オフセット（画素）
     Private Rstep_3D As Integer                         'MIN+5%←１目盛
     Private T3Dstep_3D As Integer                       'MⅡ+5%←12目盛
     Private Tstep_3D As Integer                         'MⅡ+5%←7目盛
