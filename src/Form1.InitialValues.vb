@@ -186,14 +186,13 @@ Partial Public Class Form1
     ''' bank. writeinifile and verifyinifile parse this file.
     ''' </summary>
     Private Sub readinifile(filenames)
-        Dim setDatenum As Integer
         Dim idx As Integer
         Dim i As Integer
         Dim FileNum As Integer
         idx = 0
         FileNum = FreeFile()
         FileOpen(FileNum, filenames, OpenMode.Output)
-        PrintLine(FileNum, """Version"",""eBREAKER_iniData"",""1.0""")
+        PrintLine(FileNum, """Version"",""eBREAKER_iniData"",""" & DATAFILEVER & """")
         Dim Datet As Object = DateTime.Now.ToString("yyyy/MM/dd (ddd) HH:mm:ss")
         PrintLine(FileNum, """SaveDate"",""" & Datet & """")
         For idx = 0 To 15
@@ -210,8 +209,7 @@ Partial Public Class Form1
             ' "A",0,12,...
             Dim strLine As String = """" & Hex(idx) & """"
             For i = 0 To 15
-                setDatenum = CInt((rDATA(i)))
-                strLine = strLine & "," & setDatenum
+                strLine = strLine & "," & rDATA(i)
             Next i
             PrintLine(FileNum, strLine)
         Next idx
