@@ -332,7 +332,6 @@ Partial Public Class Form1
     ''' </summary>
     Private Function fitocolor(ByVal num As Integer, ByVal r As Integer)
         If サブコン時燃料編集ToolStripMenuItem.Checked = True Then
-
             ' The sign is ignored, so equal positive and negative corrections share a colour. 2000
             ' maps to index 255, and -1000 gives 127.5, which becomes 128 as an index. ans needs
             ' 256 entries.
